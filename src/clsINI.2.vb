@@ -1,0 +1,554 @@
+Public Class clsINI_Datastore
+
+    ''' <summary>
+    ''' Values are row indices into keys, so their order must match the rows.
+    ''' </summary>
+    Enum keyPos
+        Avviato
+        Progetto_selezionato
+        Log_file
+    End Enum
+
+
+    Private Shared secCultura As String = "LANG"
+    Private Shared keyCultura As String = "LANGUAGE"
+    Private Shared keyDP As String = "DECIMAL POINT"
+    Private Shared strDP As String = "."
+    Public Shared sezGenerale As String = "GENERAL"
+    Public Shared keyLang As String = "LANGUAGE"
+    Public Shared keyUpdate As String = "UPDATE"
+    Public Shared keyUpdateName As String = "UPDATE-NAME"
+
+
+    Private Shared culturaIT As String = "it"
+    Private Shared culturaEN As String = "en"
+
+    Private filen As String
+    Private cultura As String
+    Private culturaId As Integer
+    ''' <summary>
+    ''' A code's position in this array becomes culturaId: 0 for "it", 1 for "en". culturaId stays 0
+    ''' until loadCultura or saveCultura matches a code.
+    ''' </summary>
+    Private cultureDisponibili() As String = {culturaIT, culturaEN}
+
+    Private sepNumeri As String
+
+    ''' <summary>
+    ''' Operator lists are kept in one section per language, chosen by culturaId, so changing the
+    ''' language reads a different section.
+    ''' </summary>
+    Private secs() As String = {"CENTRO SERVIZI OPERATORI TELEFONICI", _
+                                "TELEPHONE OPERATORS SERVICE CENTRE"}
+    Private secsGPRS() As String = {"GPRS OPERATORI TELEFONICI", _
+                                    "GPRS TELEPHONE OPERATORS"}
+
+
+    ''' <summary>
+    ''' Each row holds the Italian section and key in columns 0 and 1 and the English ones in 2 and
+    ''' 3. culturaId * 2 picks the pair.
+    ''' </summary>
+    Private keys(,) As String = { _
+        {"CONFIGURAZIONE DATASTORE", "AVVIATO", "DATASTORE SETTINGS", "STARTED", "", ""}, _
+        {"CONFIGURAZIONE DATASTORE", "PROGETTO SELEZIONATO", "DATASTORE SETTINGS", "SELECTED PROJECT", "", ""}, _
+        {"CONFIGURAZIONE DATASTORE", "LOG FILE", "DATASTORE SETTINGS", "LOG FILE", "", ""} _
+    }
+
+
+    ''' <summary>
+    ''' The match is exact, so "EN" or "it-IT" fails. On False, culturaId keeps its previous value.
+    ''' </summary>
+    Public Function loadCultura() As Boolean
+        Dim i As Integer
+        cultura = clsINI.INI_LEGGI(filen, secCultura, keyCultura, "")
+        For i = 1 To cultureDisponibili.Length
+            If cultura = cultureDisponibili(i - 1) Then
+                culturaId = i - 1
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    ''' <summary>
+    ''' Nothing is written unless cult is one of cultureDisponibili.
+    ''' </summary>
+    Public Function saveCultura(ByVal cult As String, ByVal separatoreDecimale As String) As Boolean
+        Dim i As Integer
+        For i = 1 To cultureDisponibili.Length
+            If cult = cultureDisponibili(i - 1) Then
+                culturaId = i - 1
+                sepNumeri = separatoreDecimale
+                clsINI.INI_SCRIVI(filen, secCultura, keyCultura, cult)
+                clsINI.INI_SCRIVI(filen, secCultura, keyDP, strDP)
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+
+    Private Function getSecKey(ByVal v As Integer) As String()
+        Dim ss(2) As String
+        ss(0) = keys(v, 0 + culturaId * 2)
+        ss(1) = keys(v, 1 + culturaId * 2)
+        ss(2) = keys(v, 2 + culturaId * 2)
+        Return ss
+    End Function
+
+    Private Function readKey(ByVal v As Integer) As String
+        Dim ss() As String
+        ss = getSecKey(v)
+        Return clsINI.INI_LEGGI(filen, ss(0), ss(1), ss(2))
+    End Function
+
+    Private Sub writeKey(ByVal v As Integer, ByVal str As String)
+        Dim ss() As String
+        ss = getSecKey(v)
+        clsINI.INI_SCRIVI(filen, ss(0), ss(1), str)
+    End Sub
+
+
+    ''' <summary>
+    ''' Any non-zero integer is True. CInt rounds first, so "0.4" is False. An empty or non-numeric
+    ''' value throws InvalidCastException.
+    ''' </summary>
+    Private Function toBool(ByVal s As String) As Boolean
+        Dim i As Integer
+        i = CInt(s)
+        If i <> 0 Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    ''' <summary>
+    ''' Writes "1" or "0", which toBool reads back.
+    ''' </summary>
+    Private Function toStrBool(ByVal b As Boolean) As String
+        Dim i As Integer
+        If b = True Then i = 1 Else i = 0
+        Return String.Format("{0}", i)
+    End Function
+
+    ''' <summary>
+    ''' Stored numbers use "." as the separator, which is swapped for the current culture's
+    ''' separator before CDbl. For example, "3.5" under a culture using "," becomes "3,5" and parses
+    ''' as 3.5. The local sepNumeri hides the field.
+    ''' </summary>
+    Private Function toDouble(ByVal s As String) As Double
+        Dim sepNumeri As String
+        sepNumeri = System.Threading.Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+
+        s = s.Replace(strDP, sepNumeri)
+        Return CDbl(s)
+    End Function
+
+
+    Public Function getOperatori() As String()
+        Dim s() As String
+        s = clsINI.INI_LEGGI(filen, secs(culturaId))
+        Return s
+    End Function
+
+    ''' <summary>
+    ''' The value format is "prefix,number", split at the first comma, so "0039,12345" gives "0039"
+    ''' and "12345". A value without a comma, including a missing name, makes Substring throw.
+    ''' </summary>
+    Public Sub getOperatore(ByVal name As String, ByRef prefisso As String, ByRef numTel As String)
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, secs(culturaId), name, "")
+        Dim i As Integer
+        i = s.IndexOf(",")
+        prefisso = s.Substring(0, i)
+        numTel = s.Substring(i + 1)
+    End Sub
+    Public Function getOperatorePrefisso(ByVal name As String) As String
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, secs(culturaId), name, "")
+        Dim i As Integer
+        i = s.IndexOf(",")
+        Return s.Substring(0, i)
+    End Function
+    ''' <summary>
+    ''' Unlike the prefix reader, a value with no comma returns the whole value.
+    ''' </summary>
+    Public Function getOperatoreNumeroTelefono(ByVal name As String) As String
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, secs(culturaId), name, "")
+        Dim i As Integer
+        i = s.IndexOf(",")
+        Return s.Substring(i + 1)
+    End Function
+
+    Function load_Avviato() As Boolean
+        Dim s As String
+        s = readKey(keyPos.Avviato)
+        Return toBool(s)
+    End Function
+    Sub save_Avviato(ByRef d As Boolean)
+        Dim s As String
+        s = toStrBool(d)
+        writeKey(keyPos.Avviato, s)
+    End Sub
+
+
+    Function load_progetto_selezionato() As String
+        Dim s As String
+        s = readKey(keyPos.Progetto_selezionato)
+        Return s
+    End Function
+    Sub save_progetto_selezionato(ByRef d As String)
+        writeKey(keyPos.Progetto_selezionato, d)
+    End Sub
+
+    ''' <summary>
+    ''' GENERAL/LANGUAGE is a separate key from the LANG/LANGUAGE key that loadCultura uses.
+    ''' </summary>
+    Function load_language() As String
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, sezGenerale, keyLang, "")
+        Return s
+    End Function
+    Sub save_language(ByRef d As String)
+        clsINI.INI_SCRIVI(filen, sezGenerale, keyLang, d)
+    End Sub
+
+    Function load_update() As String
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, sezGenerale, keyUpdate, "")
+        Return s
+    End Function
+    Sub save_update(ByRef d As String)
+        clsINI.INI_SCRIVI(filen, sezGenerale, keyUpdate, d)
+    End Sub
+
+    Function load_update_name() As String
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, sezGenerale, keyUpdateName, "")
+        Return s
+    End Function
+    Sub save_update_name(ByRef d As String)
+        clsINI.INI_SCRIVI(filen, sezGenerale, keyUpdateName, d)
+    End Sub
+
+
+    ''' <summary>
+    ''' The value holds four comma-separated fields: APN, DNS1, DNS2, SMTP. Fewer fields throw
+    ''' IndexOutOfRangeException, extra fields are ignored, and spaces are kept.
+    ''' </summary>
+    Public Sub getOperatoreGPRS(ByVal name As String, ByRef apn As String, ByRef dns1 As String, ByRef dns2 As String, ByRef smtp As String)
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, secsGPRS(culturaId), name, "")
+        Dim sp As String = s
+        Dim ss() As String
+        ss = sp.Split(","c)
+        apn = ss(0)
+        dns1 = ss(1)
+        dns2 = ss(2)
+        smtp = ss(3)
+    End Sub
+    Public Function getOperatoriGPRS() As String()
+        Dim s() As String
+        s = clsINI.INI_LEGGI(filen, secsGPRS(culturaId))
+        Return s
+    End Function
+    ''' <summary>
+    ''' Returns only the APN field. A missing name gives an empty string.
+    ''' </summary>
+    Public Function getOperatoreGPRS(ByVal name As String) As String
+        Dim s As String
+        s = clsINI.INI_LEGGI(filen, secsGPRS(culturaId), name, "")
+        Dim sp As String = s
+        Dim ss() As String
+        ss = sp.Split(","c)
+        Return ss(0)
+    End Function
+
+
+    Function load_Log_file() As String
+        Return readKey(keyPos.Log_file)
+    End Function
+    Sub save_Log_file(ByRef d As String)
+        writeKey(keyPos.Log_file, d)
+    End Sub
+
+
+    Public Sub New(ByVal inifile As String)
+        filen = inifile
+    End Sub
+End Class
+
+Public Class clsINI_DS_RTU_CFG
+
+    ''' <summary>
+    ''' Rows 0 to 6 map one to one. Download_File is row 7, and rows 7 to 12 are start/end pairs for
+    ''' files 1 to 3.
+    ''' </summary>
+    Enum keyPos
+        Stazione_Tipo
+        Stazione_Nome
+        Stazione_Descrizione
+        Stazione_Abilitato_Download
+        Stazione_Telefono
+        Stazione_Telefono_Prefisso
+        Stazione_Sync
+        Download_File
+    End Enum
+
+    Private Shared secCultura As String = "LANG"
+    Private Shared keyCultura As String = "LANGUAGE"
+    Private Shared keyDP As String = "DECIMAL POINT"
+    Private Shared strDP As String = "."
+
+    Private Shared culturaIT As String = "it"
+    Private Shared culturaEN As String = "en"
+
+    Private filen As String
+    Private cultura As String
+    Private culturaId As Integer
+    Private cultureDisponibili() As String = {culturaIT, culturaEN}
+
+    Private sepNumeri As String
+
+
+    ''' <summary>
+    ''' Columns 4 and 5 hold the Italian and English default values.
+    ''' </summary>
+    Private keys(,) As String = { _
+    {"CONFIGURAZIONE STAZIONE", "TIPOLOGIA", "STATION SETTINGS", "STATION TYPE", "0", "0"}, _
+    {"CONFIGURAZIONE STAZIONE", "NOME STAZIONE", "STATION SETTINGS", "STATION NAME", "", ""}, _
+    {"CONFIGURAZIONE STAZIONE", "DESCRIZIONE STAZIONE", "STATION SETTINGS", "STATION DESCRIPTION", "", ""}, _
+    {"CONFIGURAZIONE STAZIONE", "DOWNLOAD ABILITATO", "STATION SETTINGS", "ENABLED DOWNLOAD", "0", "0"}, _
+    {"CONFIGURAZIONE STAZIONE", "TELEFONO", "STATION SETTINGS", "TELEPHONE NUMBER", "", ""}, _
+    {"CONFIGURAZIONE STAZIONE", "TELEFONO PREFISSO", "STATION SETTINGS", "TELEPHONE NUMBER PREFIX", "", ""}, _
+    {"CONFIGURAZIONE STAZIONE", "SINCRONIZZA DATA/ORA", "STATION SETTINGS", "SYNC. DATE/TIME", "0", "0"}, _
+    {"CONFIGURAZIONE DOWNLOAD FILE 1 PC", "RECORD INIZIALE", "DOWNLOAD FILE 1 PC SETTINGS", "START RECORD", "0", "0"}, _
+    {"CONFIGURAZIONE DOWNLOAD FILE 1 PC", "RECORD FINALE", "DOWNLOAD FILE 1 PC SETTINGS", "END RECORD", "0", "0"}, _
+    {"CONFIGURAZIONE DOWNLOAD FILE 2 PC", "RECORD INIZIALE", "DOWNLOAD FILE 2 PC SETTINGS", "START RECORD", "0", "0"}, _
+    {"CONFIGURAZIONE DOWNLOAD FILE 2 PC", "RECORD FINALE", "DOWNLOAD FILE 2 PC SETTINGS", "END RECORD", "0", "0"}, _
+    {"CONFIGURAZIONE DOWNLOAD FILE 3 PC", "RECORD INIZIALE", "DOWNLOAD FILE 3 PC SETTINGS", "START RECORD", "0", "0"}, _
+    {"CONFIGURAZIONE DOWNLOAD FILE 3 PC", "RECORD FINALE", "DOWNLOAD FILE 3 PC SETTINGS", "END RECORD", "0", "0"} _
+    }
+    ''' <summary>
+    ''' The station type is stored as its localized text, not as its index.
+    ''' </summary>
+    Private TipoStazione(,) As String = { _
+    {"Protezione Catodica", "Cathodic Protection"}, _
+    {"Protezione Catodica ingresso corrente", "Cathodic Protection current input"} _
+    }
+    ''' <summary>
+    ''' filen is set even when the culture is not recognised. Until this or saveCultura runs, filen
+    ''' is Nothing, reads return defaults and writes do nothing.
+    ''' </summary>
+    Public Function loadCultura(ByVal filename As String) As Boolean
+        Dim i As Integer
+        filen = filename
+        cultura = clsINI.INI_LEGGI(filename, secCultura, keyCultura, "")
+        For i = 1 To cultureDisponibili.Length
+            If cultura = cultureDisponibili(i - 1) Then
+                culturaId = i - 1
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+    Public Function saveCultura(ByVal filename As String, ByVal cult As String, ByVal separatoreDecimale As String) As Boolean
+        filen = filename
+        Dim i As Integer
+        For i = 1 To cultureDisponibili.Length
+            If cult = cultureDisponibili(i - 1) Then
+                culturaId = i - 1
+                sepNumeri = separatoreDecimale
+                clsINI.INI_SCRIVI(filename, secCultura, keyCultura, cult)
+                clsINI.INI_SCRIVI(filename, secCultura, keyDP, strDP)
+                Return True
+            End If
+        Next
+        Return False
+    End Function
+
+
+    ''' <summary>
+    ''' The section and key come from the culture's column pair. The default comes from column 4 +
+    ''' culturaId, so culturaId 1 reads column 5.
+    ''' </summary>
+    Private Function getSecKey(ByVal v As Integer) As String()
+        Dim ss(2) As String
+        ss(0) = keys(v, 0 + culturaId * 2)
+        ss(1) = keys(v, 1 + culturaId * 2)
+        ss(2) = keys(v, 4 + culturaId * 1)
+        Return ss
+    End Function
+
+    Private Function readKey(ByVal v As Integer) As String
+        Dim ss() As String
+        ss = getSecKey(v)
+        Return clsINI.INI_LEGGI(filen, ss(0), ss(1), ss(2))
+    End Function
+
+    Private Sub writeKey(ByVal v As Integer, ByVal str As String)
+        Dim ss() As String
+        ss = getSecKey(v)
+        clsINI.INI_SCRIVI(filen, ss(0), ss(1), str)
+    End Sub
+
+
+    Private Function toBool(ByVal s As String) As Boolean
+        Dim i As Integer
+        i = CInt(s)
+        If i <> 0 Then
+            Return True
+        Else
+            Return False
+        End If
+    End Function
+
+    Private Function toStrBool(ByVal b As Boolean) As String
+        Dim i As Integer
+        If b = True Then i = 1 Else i = 0
+        Return String.Format("{0}", i)
+    End Function
+
+    Private Function toDouble(ByVal s As String) As Double
+        Dim sepNumeri As String
+        sepNumeri = System.Threading.Thread.CurrentThread.CurrentCulture.NumberFormat.CurrencyDecimalSeparator
+
+        s = s.Replace(strDP, sepNumeri)
+        Return CDbl(s)
+    End Function
+
+    ''' <summary>
+    ''' A d outside 0 to 1 throws IndexOutOfRangeException.
+    ''' </summary>
+    Private Function encodeTipo(ByVal d As Integer) As String
+        Return TipoStazione(d, culturaId)
+    End Function
+
+    ''' <summary>
+    ''' Only the current culture's text is matched, so a value saved under the other language gives
+    ''' -1, as does the default "0".
+    ''' </summary>
+    Private Function decodeTipo(ByVal s As String) As Integer
+        Dim i As Integer
+        For i = 0 To TipoStazione.GetUpperBound(0)
+            If TipoStazione(i, culturaId) = s Then
+                Return i
+            End If
+        Next
+        Return -1
+    End Function
+
+    Public Function load_Stazione_Tipo() As Integer
+        Dim s As String
+        s = readKey(keyPos.Stazione_Tipo)
+        Return decodeTipo(s)
+    End Function
+    Public Sub save_Stazione_Tipo(ByRef d As Integer)
+        writeKey(keyPos.Stazione_Tipo, encodeTipo(d))
+    End Sub
+
+    Public Function load_Stazione_Nome() As String
+        Return readKey(keyPos.Stazione_Nome)
+    End Function
+    Public Sub save_Stazione_Nome(ByRef d As String)
+        writeKey(keyPos.Stazione_Nome, d)
+    End Sub
+
+    Public Function load_Stazione_Descrizione() As String
+        Return readKey(keyPos.Stazione_Descrizione)
+    End Function
+    Public Sub save_Stazione_Descrizione(ByRef d As String)
+        writeKey(keyPos.Stazione_Descrizione, d)
+    End Sub
+
+    Public Function load_Stazione_Abilitato_Download() As Boolean
+        Dim s As String
+        s = readKey(keyPos.Stazione_Abilitato_Download)
+        Return toBool(s)
+    End Function
+    Public Sub save_Stazione_Abilitato_Download(ByRef d As Boolean)
+        Dim s As String
+        s = toStrBool(d)
+        writeKey(keyPos.Stazione_Abilitato_Download, s)
+    End Sub
+
+    Public Function load_Stazione_Telefono() As String
+        Return readKey(keyPos.Stazione_Telefono)
+    End Function
+    Public Sub save_Stazione_Telefono(ByRef d As String)
+        writeKey(keyPos.Stazione_Telefono, d)
+    End Sub
+
+    Public Function load_Stazione_Telefono_Prefisso() As String
+        Return readKey(keyPos.Stazione_Telefono_Prefisso)
+    End Function
+    Public Sub save_Stazione_Telefono_Prefisso(ByRef d As String)
+        writeKey(keyPos.Stazione_Telefono_Prefisso, d)
+    End Sub
+
+    Public Function load_Stazione_Sync() As Boolean
+        Dim s As String
+        s = readKey(keyPos.Stazione_Sync)
+        Return toBool(s)
+    End Function
+    Public Sub save_Stazione_Sync(ByRef d As Boolean)
+        Dim s As String
+        s = toStrBool(d)
+        writeKey(keyPos.Stazione_Sync, s)
+    End Sub
+
+    ''' <summary>
+    ''' A file is listed only when its start value is non-empty. Absent keys read as the default
+    ''' "0", so all three files come back as 0 to 0 unless a start key is stored empty. An empty or
+    ''' non-numeric end value makes CInt throw.
+    ''' </summary>
+    Public Function load_Files() As clsDSfile()
+        ' File 1
+        Dim ds(-1) As clsDSfile
+        Dim s, s1 As String
+        Dim f As clsDSfile
+        s = readKey(keyPos.Download_File)
+        If s <> "" Then
+            s1 = readKey(keyPos.Download_File + 1)
+            f = New clsDSfile(clsDSfile.TipoFile.File1_PC, CInt(s), CInt(s1))
+            ReDim Preserve ds(ds.Length)
+            ds(ds.Length - 1) = f
+        End If
+
+        s = readKey(keyPos.Download_File + 2)
+        If s <> "" Then
+            s1 = readKey(keyPos.Download_File + 3)
+            f = New clsDSfile(clsDSfile.TipoFile.File2_PC, CInt(s), CInt(s1))
+            ReDim Preserve ds(ds.Length)
+            ds(ds.Length - 1) = f
+        End If
+
+        s = readKey(keyPos.Download_File + 4)
+        If s <> "" Then
+            s1 = readKey(keyPos.Download_File + 5)
+            f = New clsDSfile(clsDSfile.TipoFile.File3_PC, CInt(s), CInt(s1))
+            ReDim Preserve ds(ds.Length)
+            ds(ds.Length - 1) = f
+        End If
+
+        Return ds
+    End Function
+
+    Public Sub save_Files(ByRef d As clsDSfile())
+        Dim j As Integer
+        If d IsNot Nothing Then
+            For j = 0 To d.Length - 1
+                ' The start row is Download_File + fileTipo * 2 and the end row is one more, so
+                ' fileTipo value 1 writes rows 9 and 10. Nothing is written when d is Nothing, and
+                ' files missing from d keep their stored values.
+                writeKey(keyPos.Download_File + CInt(d(j).fileTipo) * 2, CStr(d(j).recordStart))
+                writeKey(keyPos.Download_File + (CInt(d(j).fileTipo) * 2 + 1), CStr(d(j).recordStop))
+            Next
+        End If
+    End Sub
+
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ucProgetto
+    Inherits System.Windows.Forms.UserControl
+
+End Class
