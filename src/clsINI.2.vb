@@ -92,7 +92,7 @@ Public Class clsINI_Datastore
         Dim ss(2) As String
         ss(0) = keys(v, 0 + culturaId * 2)
         ss(1) = keys(v, 1 + culturaId * 2)
-        ss(2) = keys(v, 2 + culturaId * 2)
+        ss(2) = keys(v, 4 + culturaId)
         Return ss
     End Function
 

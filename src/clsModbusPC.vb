@@ -515,6 +515,26 @@ Public Class clsModbusPC
         End Try
     End Function
     ''' <summary>
+    ''' Reads the five modem registers at 1040, the mirror of write_Modem_GSM.
+    ''' </summary>
+    Public Function read_Modem_GSM() As Boolean
+        Dim v(-1) As Integer
+        Try
+            v = mModbus.Read_Holding_Registers(1040, 5)
+            If v.Length = 5 Then
+                mPC.oraAcc = New DateTime(2000, 1, 1, (v(0) \ 60) Mod 24, v(0) Mod 60, 0)
+                mPC.durataAcc = v(1) * &H10000 + v(2)
+                mPC.freqAcc = v(3)
+                mPC.freqInvio = v(4)
+                Return True
+            Else
+                Return False
+            End If
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+    ''' <summary>
     ''' Writes the five modem registers at 1040: start time, duration as two registers, switch-on
     ''' frequency and send frequency. Only the hour and minute of oraAcc are sent.
     ''' </summary>
@@ -864,6 +884,21 @@ Public Class clsModbusPC
             b = mModbus.Write_Multiple_Register(2000, 6, v)
             If b.Length = 0 Then Return False
 
+            Return True
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
+    ''' <summary>
+    ''' Reads the six clock registers from 2000, the mirror of write_DataOra. d is set only from a
+    ''' full reply holding a valid date.
+    ''' </summary>
+    Public Function read_DataOra(ByRef d As Date) As Boolean
+        Dim v(-1) As Integer
+        Try
+            v = mModbus.Read_Holding_Registers(2000, 6)
+            If v.Length <> 6 Then Return False
+            d = New DateTime(v(0), v(1), v(2), v(3), v(4), v(5))
             Return True
         Catch ex As Exception
             Return False

@@ -47,7 +47,12 @@ Public Class clsOperazioniProgetto
     Public Function getIndiceStazione() As Integer
         Return mindStazione
     End Function
+    ''' <summary>
+    ''' The lines that the serial port, the modem and the Modbus master wrote to the program's log
+    ''' since the previous call.
+    ''' </summary>
     Public Sub getLogModem(ByRef dd() As Date, ByRef ss() As String)
+        mLog.getLog(dd, ss)
     End Sub
     Public Function leggiFW_PC() As Integer
         Dim m As New clsModbusPC

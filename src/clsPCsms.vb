@@ -25,6 +25,10 @@ Public Class clsPCsms
     Public sqm_ora_min_ain1() As Double = New Double(1) {}
     Public sqm_ora_max_ain1() As Double = New Double(1) {}
     Public sqm_giorno_ain1() As Double = New Double(1) {}
+    ''' <summary>
+    ''' The analog input decoded into each slot: 0 for AIN1, 1 for AIN2, -1 when the slot is empty.
+    ''' </summary>
+    Public anaSlot() As Integer = New Integer() {-1, -1}
 
     'giorno stato
     Public canaleONOFF As Boolean
@@ -42,6 +46,45 @@ Public Class clsPCsms
         DAY4 = 44
         EV_RIPRISTINO_FUNZIONAMENTO = 80
     End Enum
+
+    ''' <summary>
+    ''' Decodes one SMS of the station. Header: station code (6 digits), tipo (2), then for the
+    ''' daily types 41-44 the first day ddMMyy (6), the number of days g (1) and the channel a (1),
+    ''' followed by the 72-character blocks at 16 and 88 (twelve 6-digit fields each); for the
+    ''' event type 80 the time ddMMyyHHmm (10), the event code (3) and the ON/OFF, battery and
+    ''' state flags (1 each). False when the text does not follow that layout.
+    ''' </summary>
+    Public Function decode(ByVal msg As String) As Boolean
+        Try
+            msg = msg.Trim()
+            tipo = Integer.Parse(msg.Substring(6, 2))
+            If tipo = TipoSMS.EV_RIPRISTINO_FUNZIONAMENTO Then
+                timestamp = DateTime.ParseExact(msg.Substring(8, 10), "ddMMyyHHmm", Globalization.CultureInfo.InvariantCulture)
+                evento = Integer.Parse(msg.Substring(18, 3))
+                canaleONOFF = msg.Substring(21, 1) <> "0"
+                batteriaScarica = msg.Substring(22, 1) <> "0"
+                statoRTU = msg.Substring(23, 1) <> "0"
+                Return True
+            End If
+            If tipo < TipoSMS.DAY1 OrElse tipo > TipoSMS.DAY4 Then Return False
+            timestamp = DateTime.ParseExact(msg.Substring(8, 6), "ddMMyy", Globalization.CultureInfo.InvariantCulture)
+            ngiorni = Integer.Parse(msg.Substring(14, 1))
+            nAna = Integer.Parse(msg.Substring(15, 1))
+            anaSlot(0) = -1
+            anaSlot(1) = -1
+            If Not decodeDatiGiorno(ngiorni, nAna, msg) Then Return False
+            ' Every field of each decoded block must be a whole number.
+            For i As Integer = 0 To 1
+                If anaSlot(i) < 0 Then Continue For
+                For f As Integer = 0 To 11
+                    Integer.Parse(msg.Substring(16 + 72 * i + 6 * f, 6))
+                Next
+            Next
+            Return anaSlot(0) >= 0
+        Catch ex As Exception
+            Return False
+        End Try
+    End Function
 
     Sub New(ByRef s As clsRTUds)
         staz = s
@@ -122,6 +165,7 @@ Public Class clsPCsms
         Try
             Dim rtu_cfg As clsRTUcfgPC = staz.cfg.mCfg
             rtu_cfg.tipo = staz.tipo
+            anaSlot(ind) = ana
 
             ' Only the mean goes through toRegister. The mean always uses the first scaling,
             ' whatever ana is.

@@ -512,11 +512,11 @@ Public Class ucDSdownload
     End Sub
 
     Private Sub addLogDs(ByVal msg As String)
-
+        If frmMain IsNot Nothing Then frmMain.addLog(msg)
     End Sub
 
     Private Sub addLogDs(ByVal ts As DateTime, ByVal msg As String)
-
+        If frmMain IsNot Nothing Then frmMain.addLog(ts, msg)
     End Sub
 
     Public Sub suonoSMSThread()

@@ -1,7 +1,7 @@
 Imports System
 Imports System.Windows.Forms
 Imports MICRO_RTU_PC_CONFIGURATOR.clsRTUds.TipoStazione
-Imports MICRO_RTU_PC_CONFIGURATOR.clsDScontatore
+Imports MICRO_RTU_PC_CONFIGURATOR.clsRTUds
 Imports MICRO_RTU_PC_CONFIGURATOR.clsDSfile
 
 Partial Public Class ucProgetto
@@ -10,7 +10,7 @@ Partial Public Class ucProgetto
     ''' A field initializer runs at construction, so this takes whatever mFrmMain holds at that
     ''' moment.
     ''' </summary>
-    Private frmMain As frmMicroRTU = mFrmMain
+    Private frmMain As frmDatastore = mFrmMain
     Private prj As New clsProgetto        'Questo è il progetto RAM corrente con cui lavoro
     ''' <summary>
     ''' The empty database is looked for next to the executable, not in the working directory.
