@@ -77,8 +77,10 @@ Public Class clsINI_Progetto
     {"CONFIGURAZIONE BACKUP", "FTP", "BACKUP SETTINGS", "FTP", "0", "0"} _
     }
 
+    ''' <summary>Throws FileNotFoundException when the project file does not exist.</summary>
     Public Function loadCultura(ByVal filename As String) As Boolean
         Dim i As Integer
+        If Not IO.File.Exists(filename) Then Throw New IO.FileNotFoundException(filename)
         filen = filename
         cultura = clsINI.INI_LEGGI(filename, secCultura, keyCultura, "")
         For i = 1 To cultureDisponibili.Length
