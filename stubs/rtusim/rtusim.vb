@@ -204,7 +204,7 @@ Module rtusim
     ''' <summary>
     ''' One record of a data file, made from the clock and the live values; Nothing past the
     ''' stored records. File 1: AIN1 min/avg/max, AIN2 min/avg/max. File 2: 14 day values a
-    ''' channel. File 3: 16 samples of time (seconds since 1970, high and low word), AIN1, AIN2.
+    ''' channel. File 3: 16 samples of time (seconds of the device clock since 1970, high and low word), AIN1, AIN2.
     ''' </summary>
     Private Function recordFile(ByVal file As Integer, ByVal rec As Integer) As Integer()
         If rec < 0 OrElse rec >= nRecord Then Return Nothing
@@ -225,7 +225,7 @@ Module rtusim
                 Return v
             Case 3
                 Dim v(63) As Integer
-                Dim t0 = CLng((DateTime.UtcNow + orologio - New DateTime(1970, 1, 1)).TotalSeconds) - rec * 16 * 60L
+                Dim t0 = CLng((DateTime.Now + orologio - New DateTime(1970, 1, 1)).TotalSeconds) - rec * 16 * 60L
                 For i As Integer = 0 To 15
                     Dim t = t0 + i * 60L
                     v(4 * i) = CInt(t >> 16) And &HFFFF
