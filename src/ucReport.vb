@@ -16,7 +16,7 @@ Public Class ucReport
     Private ReadOnly dtpDa As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "dd/MM/yyyy HH:mm", .Width = 140}
     Private ReadOnly dtpA As New DateTimePicker With {.Format = DateTimePickerFormat.Custom, .CustomFormat = "dd/MM/yyyy HH:mm", .Width = 140}
     Private WithEvents btnDisegna As New Button With {.Text = "Disegna", .Width = 90}
-    Private WithEvents btnEsci As New Button With {.Text = "Esci", .Width = 90}
+    Friend WithEvents btnEsci As New Button With {.Text = "Esci", .Width = 90}
     Private ReadOnly lblMessaggio As New System.Windows.Forms.Label With {.AutoSize = True, .ForeColor = Color.DarkRed, .Padding = New Padding(0, 6, 0, 0)}
     Friend ReadOnly grafico As New ZedGraphControl With {.Dock = DockStyle.Fill}
     Private prj As clsProgetto

@@ -4,6 +4,16 @@ Imports Mono.Data.Sqlite
 Public Module Progetti
     Public ReadOnly Property Cartella As String = AppDomain.CurrentDomain.BaseDirectory
 
+    ''' <summary>
+    ''' The program finds its data files next to the running exe (Application.StartupPath); under the
+    ''' test host that is the host's folder, so the files that ship with the program are put there.
+    ''' </summary>
+    Public Sub fileProgramma()
+        For Each f In New String() {"default.prjdspc", "default.urtupc", "Vuoto.mdb", "MICRO_RTU_PC_CONFIGURATOR.ini"}
+            IO.File.Copy(IO.Path.Combine(Cartella, f), IO.Path.Combine(Windows.Forms.Application.StartupPath, f), True)
+        Next
+    End Sub
+
     Public Function nuovaCartella() As String
         Dim d = IO.Path.Combine(IO.Path.GetTempPath(), "rtutest_" & Guid.NewGuid().ToString("N"))
         IO.Directory.CreateDirectory(d)
