@@ -246,7 +246,7 @@ Partial Public Class ucProgetto
     End If
     copyFromStaz(r)
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
-    stazioneAddMin()
+    stazioneAzzeraLocale()
   End Sub
   Private Sub abilitaStazioneFR(ByVal b As Boolean)
     gbStazioneFR.Enabled = b

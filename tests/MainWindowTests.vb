@@ -2,12 +2,17 @@ Imports System.Windows.Forms
 
 Public Class MainWindowTests
 
-    ''' <summary>Answers OK to the program's confirmation boxes while a modal loop runs.</summary>
-    Friend Shared Function confermaMessaggi() As Timer
-        Dim t As New Timer With {.Interval = 200}
+    ''' <summary>
+    ''' Answers OK to the program's message boxes while a modal loop runs; their texts go to visti.
+    ''' </summary>
+    Friend Shared Function confermaMessaggi(Optional ByVal visti As List(Of String) = Nothing) As Timer
+        Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-                                   If TypeOf f Is frmVisualizzaMessaggio Then f.DialogResult = DialogResult.OK
+                                   If TypeOf f Is frmVisualizzaMessaggio AndAlso f.Visible Then
+                                       If visti IsNot Nothing Then visti.Add(f.Controls.OfType(Of Label)().First().Text)
+                                       f.DialogResult = DialogResult.OK
+                                   End If
                                Next
                            End Sub
         t.Start()

@@ -1,0 +1,181 @@
+Imports System.Reflection
+Imports System.Windows.Forms
+
+''' <summary>The configurator's jobs, driven through its page controls as a user would.</summary>
+Public Class ConfiguratorTests
+    Implements IDisposable
+
+    Private ReadOnly frm As frmDatastore
+    Private ReadOnly cfg As ucProgetto
+    Private ReadOnly visti As New List(Of String)
+    Private ReadOnly conferma As Timer
+
+    Public Sub New()
+        fileProgramma()
+        frm = MICRO_RTU_PC_CONFIGURATOR.My.MyProject.Forms.frmDatastore
+        frm.Show()
+        Dim uc = frm.Controls.OfType(Of ucDatastore)().Single()
+        MainWindowTests.paginaAttuale(uc).Controls(0).Controls.OfType(Of Button)().First().PerformClick()
+        cfg = CType(MainWindowTests.paginaAttuale(uc), ucProgetto)
+        conferma = MainWindowTests.confermaMessaggi(visti)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        conferma.Dispose()
+        frm.Close()
+    End Sub
+
+    Private Function stato() As Integer
+        Return CInt(GetType(ucProgetto).GetField("stato", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(cfg))
+    End Function
+
+    ''' <summary>What "Carica progetto" does once its file dialog has given the file.</summary>
+    Private Sub apriProgetto(ByVal filename As String)
+        Dim t = GetType(ucProgetto)
+        Dim prj = CType(t.GetField("prj", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(cfg), clsProgetto)
+        Assert.True(prj.load(filename))
+        t.GetMethod("copyFromPrj", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cfg, Nothing)
+        t.GetMethod("setStato", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cfg, New Object() {6})
+    End Sub
+
+    Private Sub scegliStazione(ByVal i As Integer)
+        cfg.lvStazioni.Items(i).Selected = True
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub ProjectAndStationAreMadeThroughThePages()
+        Dim dir = nuovaCartella()
+        cfg.btnNuovoPrj.PerformClick()
+        cfg.txtWorkingDir.Text = dir
+        cfg.txtNomeProgetto.Text = "Impianto"
+        cfg.txtDescrizioneProgetto.Text = "Acquedotto"
+        Dim pagine As New List(Of Integer)
+        While cfg.btnAvanti.Enabled
+            cfg.btnAvanti.PerformClick()
+            pagine.Add(stato())
+        End While
+        Assert.Equal(New Integer() {2, 3, 4, 27, 5, 6}, pagine)
+        cfg.cmbLocalePortaSeriale.Items.Add(LinkRTU)
+        cfg.cmbLocalePortaSeriale.SelectedItem = LinkRTU
+        cfg.btnSalva.PerformClick()
+        Dim p As New clsProgetto
+        Assert.True(p.load(IO.Path.Combine(dir, "Impianto.prjdspc")))
+        Assert.Equal("Acquedotto", p.descrizione)
+        Assert.Equal(LinkRTU, p.serialeLocalePortn)
+
+        cfg.btnStazioneAggiungi.PerformClick()
+        cfg.txtStazioneNome.Text = "Pozzo"
+        cfg.txtStazioneCodRTU.Text = "12"
+        pagine.Clear()
+        While cfg.btnAvanti.Enabled
+            cfg.btnAvanti.PerformClick()
+            pagine.Add(stato())
+        End While
+        Assert.Equal(New Integer() {11, 20, 12, 13, 14, 16, 17, 23, 24, 25, 26, 15}, pagine)
+        cfg.btnSalva.PerformClick()
+        Assert.Empty(visti.Where(Function(m) m <> MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_salvareStazioneQ AndAlso m <> MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_salvareProgettoQ))
+        Assert.True(p.load(p.filename))
+        Assert.Equal("Pozzo", Assert.Single(p.stazioni.Cast(Of clsRTUds)()).nome)
+        Assert.Equal("12", CType(CType(p.stazioni(0), clsRTUds).cfg.mCfg, clsRTUcfgPC).codRTU)
+
+        ' A second station with the same name is refused.
+        cfg.btnStazioneAggiungi.PerformClick()
+        cfg.txtStazioneNome.Text = "Pozzo"
+        cfg.btnSalva.PerformClick()
+        Assert.Contains(MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_nomeStazioneDuplicato, visti)
+        Assert.True(p.load(p.filename))
+        Assert.Equal(1, p.stazioni.Count)
+
+        ' Edited under a new name, then removed.
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneEdit.PerformClick()
+        cfg.txtStazioneNome.Text = "Sorgente"
+        cfg.btnSalva.PerformClick()
+        Assert.True(p.load(p.filename))
+        Assert.Equal("Sorgente", CType(Assert.Single(p.stazioni), clsRTUds).nome)
+        Assert.False(File.Exists(IO.Path.Combine(dir, "Pozzo.urtupc")))
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneRimuovi.PerformClick()
+        Assert.Equal(0, cfg.lvStazioni.Items.Count)
+    End Sub
+
+    <Fact>
+    Public Sub LocalStationJobsReachTheRtu()
+        Dim p = nuovoProgetto(1)
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneImpostaDataOra.PerformClick()
+        cfg.dataStazioneModifica.Value = New DateTime(2030, 1, 2)
+        cfg.oraStazioneModifica.Value = New DateTime(2000, 1, 1, 3, 4, 5)
+        cfg.btnStazioneInviaLocaleDataOra.PerformClick()
+        cfg.dataStazioneModifica.Value = New DateTime(2020, 1, 1)
+        cfg.btnStazioneLeggiLocaleDataOra.PerformClick()
+        Assert.Equal(New DateTime(2030, 1, 2), cfg.dataStazioneModifica.Value.Date)
+        cfg.btnStazioneSyncLocaleDataOra.PerformClick()
+        cfg.btnIndietro.PerformClick()
+
+        scegliStazione(0)
+        cfg.btnStazioneInvia.PerformClick()
+        cfg.btnStazioneInviaLocaleCFGcompleta.PerformClick()
+        cfg.btnIndietro.PerformClick()
+        scegliStazione(0)
+        cfg.btnStazioneLeggi.PerformClick()
+        cfg.btnStazioneLeggiLocaleCFGcompleta.PerformClick()
+        cfg.btnIndietro.PerformClick()
+
+        scegliStazione(0)
+        cfg.btnStazioneAzzera.PerformClick()
+        Assert.Contains(MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_okAzzera, visti)
+
+        scegliStazione(0)
+        cfg.btnStazioneInviaComandi.PerformClick()
+        cfg.btnStazioneInviaLocCmdFR.PerformClick()
+        cfg.btnIndietro.PerformClick()
+
+        scegliStazione(0)
+        cfg.btnStazioneTest.PerformClick()
+        cfg.btnStazioneTestLocale.PerformClick()
+        cfg.btnStazioneTestGPavvia.PerformClick()
+        Assert.Equal("1890.12", cfg.txtStazioneTestPCversFirmware.Text)
+        Assert.Equal("0", cfg.txtStazioneTestPCgiorniFunz.Text)
+        cfg.btnStazioneTestGPferma.PerformClick()
+        Assert.Empty(visti.Where(Function(m) m <> MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_okAzzera))
+
+        Dim s = apri(LinkRTU, 300)
+        Try
+            Dim m As New Controlli.clsModbus
+            m.Modbus_setSerial(s)
+            Assert.Equal(110, m.Read_Holding_Registers(3000, 1)(0))
+            Assert.Equal(CInt(CType(CType(p.stazioni(0), clsRTUds).cfg.mCfg, clsRTUcfgPC).codRTU), m.Read_Holding_Registers(1000, 1)(0))
+        Finally
+            s.Serial_Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub RemoteDateAndSmsCommandsGoThroughTheModem()
+        If File.Exists(Outbox) Then File.Delete(Outbox)
+        Dim p = nuovoProgetto(1)
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneImpostaDataOra.PerformClick()
+        cfg.btnStazioneLeggiRemotoDataOra.PerformClick()
+        Assert.Empty(visti)
+        cfg.btnIndietro.PerformClick()
+
+        scegliStazione(0)
+        cfg.btnStazioneInviaComandiSMS.PerformClick()
+        cfg.btnStazioneInvioSMScfgAcc.PerformClick()
+        cfg.btnStazioneInvioSMSsoglie.PerformClick()
+        cfg.btnStazioneInvioSMSgiorno.PerformClick()
+        cfg.btnStazioneInvioSMSminuto.PerformClick()
+        cfg.btnStazioneInvioSMSdata.PerformClick()
+        Assert.Empty(visti)
+        Dim inviati = File.ReadAllLines(Outbox)
+        Assert.Equal(5, inviati.Length)
+        Assert.All(inviati, Sub(r) Assert.StartsWith("+393331" & vbTab, r))
+    End Sub
+End Class
