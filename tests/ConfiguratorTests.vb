@@ -178,4 +178,60 @@ Public Class ConfiguratorTests
         Assert.Equal(5, inviati.Length)
         Assert.All(inviati, Sub(r) Assert.StartsWith("+393331" & vbTab, r))
     End Sub
+
+    Private Sub esegui(ByVal metodo As String)
+        GetType(ucProgetto).GetMethod(metodo, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cfg, Nothing)
+    End Sub
+
+    <Fact>
+    Public Sub FtpAddressIsSplitAndRebuilt()
+        cfg.txtFTP_address.Text = "ftp://dati:segreta@ftp.example.org:2121/rtu/in"
+        esegui("estraiDatiPercorsoFTP")
+        Assert.Equal(New String() {"ftp.example.org", "dati", "segreta", "2121", "rtu/in"},
+                     New String() {cfg.txtFTP_server.Text, cfg.txtFTP_user.Text, cfg.txtFTP_psw.Text, cfg.txtFTP_tcpPort.Text, cfg.txtFTP_path.Text})
+        cfg.txtFTP_tcpPort.Text = "21"
+        Assert.Equal("ftp://dati:segreta@ftp.example.org:21/rtu/in", cfg.txtFTP_address.Text)
+        cfg.txtFTP_address.Text = "ftp.example.org/in"
+        esegui("estraiDatiPercorsoFTP")
+        Assert.Equal(New String() {"ftp.example.org", "", "", "", "in"},
+                     New String() {cfg.txtFTP_server.Text, cfg.txtFTP_user.Text, cfg.txtFTP_psw.Text, cfg.txtFTP_tcpPort.Text, cfg.txtFTP_path.Text})
+        cfg.txtFTP_user.Text = "anonimo"
+        Assert.Equal("ftp://anonimo@ftp.example.org/in", cfg.txtFTP_address.Text)
+    End Sub
+
+    <Fact>
+    Public Sub OperatorsFillTheirFieldsFromTheApplicationIni()
+        cfg.txtGPRS_APN.Text = ""
+        esegui("setPaginaStazioneModemGPRS")
+        Assert.Equal(New String() {MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_nessunOperatore, "Operatore A", "Operatore B"},
+                     cfg.cmbOperatoreGPRS.Items.Cast(Of String)().ToArray())
+        Assert.Equal(0, cfg.cmbOperatoreGPRS.SelectedIndex)
+        Assert.Equal("", cfg.txtGPRS_APN.Text)
+        cfg.cmbOperatoreGPRS.SelectedIndex = 2
+        Assert.Equal(New String() {"web.operatore-b", "192.0.2.11", "192.0.2.12", "smtp.operatore-b.example"},
+                     New String() {cfg.txtGPRS_APN.Text, cfg.txtGPRS_dns1.Text, cfg.txtGPRS_dns2.Text, cfg.txtSMTP_server.Text})
+        cfg.cmbOperatoreGPRS.SelectedIndex = 0
+        Assert.Equal("web.operatore-b", cfg.txtGPRS_APN.Text)
+        esegui("setPaginaStazioneModemGPRS")
+        Assert.Equal(2, cfg.cmbOperatoreGPRS.SelectedIndex)
+        esegui("setPaginaStazioneModemGSM")
+        cfg.cmbOperatoreTelefonico.SelectedIndex = 1
+        Assert.Equal("+39", cfg.txtStazioneModemCentroServiziPrefisso.Text)
+        Assert.Equal("3000000001", cfg.txtStazioneModemCentroServiziNumTel.Text)
+    End Sub
+
+    <Fact>
+    Public Sub EveryPageLinksBackAndItsButtonsFollowThePageMap()
+        Dim t = GetType(ucProgetto)
+        Dim mappa = CType(t.GetField("MappaPagine", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(cfg), Integer(,))
+        Dim setup = CType(t.GetField("PaginaSetup", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(cfg), Object(,))
+        Assert.Equal([Enum].GetValues(GetType(ucProgetto.StatiUI)).Length, mappa.GetLength(0))
+        For k As Integer = 0 To mappa.GetLength(0) - 1
+            Assert.Equal(k, mappa(k, 0))
+            Assert.Equal(k, CInt(setup(k, 0)))
+            Assert.Equal(mappa(k, 1) <> -1, CBool(setup(k, 1)))
+            Assert.Equal(mappa(k, 2) <> -1, CBool(setup(k, 2)))
+            If mappa(k, 1) <> -1 Then Assert.Equal(k, mappa(mappa(k, 1), 2))
+        Next
+    End Sub
 End Class
