@@ -31,7 +31,7 @@ Public Class frmDatastore
         Controls.Add(menuPrincipale)
         MainMenuStrip = menuPrincipale
         Text = "MICRO RTU PC CONFIGURATOR"
-        ClientSize = New Size(1000, 740)
+        ClientSize = New Size(1250, 880)
         StartPosition = FormStartPosition.CenterScreen
     End Sub
 

@@ -22,7 +22,7 @@ Public Class ucReport
     Private prj As clsProgetto
 
     Public Sub New()
-        Dim pannelloTracce As New FlowLayoutPanel With {.Dock = DockStyle.Top, .AutoSize = True, .FlowDirection = FlowDirection.LeftToRight}
+        Dim pannelloTracce As New FlowLayoutPanel With {.Dock = DockStyle.Top, .Height = 280, .AutoScroll = True, .FlowDirection = FlowDirection.LeftToRight}
         For i As Integer = 0 To colori.Length - 1
             Dim t As New ucReportTraccia
             t.nome = "Traccia " & (i + 1)
@@ -55,8 +55,8 @@ Public Class ucReport
     End Function
 
     ''' <summary>Loads the selected project, lists its stations and the saved trace settings.</summary>
-    Private Sub ucReport_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged
-        If Not Visible OrElse mFrmMain Is Nothing Then Return
+    Private Sub ucReport_VisibleChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.VisibleChanged, Me.ParentChanged
+        If Not Visible OrElse Parent Is Nothing OrElse mFrmMain Is Nothing Then Return
         lblMessaggio.Text = ""
         prj = New clsProgetto
         If Not prj.load(New clsINI_Datastore(mFrmMain.inifile).load_progetto_selezionato()) OrElse prj.stazioni.Count = 0 Then
@@ -90,7 +90,8 @@ Public Class ucReport
             t.save(fileTracce(), i)
             If Not t.getTracciaSelected() OrElse t.getTracciaStazione() < 0 Then Continue For
             Dim db As New clsDBdatastore(prj, t.getTracciaStazione(), Nothing)
-            Dim dati = db.select_Report(t.getTracciaVariabile(), t.cmbDati.SelectedIndex, da, a)
+            ' While the trace hides its source selector, day values come from both sources.
+            Dim dati = db.select_Report(t.getTracciaVariabile(), If(t.cmbDati.Visible, t.cmbDati.SelectedIndex, 2), da, a)
             If dati.Rows.Count = 0 Then
                 vuote.Add(t.nome)
                 Continue For
