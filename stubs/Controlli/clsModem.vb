@@ -141,7 +141,7 @@ Public Class clsModem
             For Each f In fini
                 If s.Contains(f) Then
                     ' A final word is whole once its line has ended (">" has no line end).
-                    If f = ">" OrElse s.Substring(s.IndexOf(f) + f.Length).Contains(vbLf) Then Return s
+                    If f = ">" OrElse f.EndsWith(vbLf) OrElse s.Substring(s.IndexOf(f) + f.Length).Contains(vbLf) Then Return s
                 End If
             Next
         End While
