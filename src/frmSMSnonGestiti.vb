@@ -20,13 +20,16 @@ Public Class frmSMSnonGestiti
         ds = New clsDatastoreSMS(prj)
         Text = "SMS non gestiti - " & IO.Path.GetFileNameWithoutExtension(progetto)
         ClientSize = New Size(760, 420)
-        StartPosition = FormStartPosition.CenterParent
+        StartPosition = FormStartPosition.CenterScreen
         lvSMS.Columns.Add("Data/ora", 140)
         lvSMS.Columns.Add("Mittente", 120)
         lvSMS.Columns.Add("Messaggio", 480)
         Dim correzione As New Panel With {.Dock = DockStyle.Bottom, .Height = 28}
         correzione.Controls.Add(txtMessaggio)
         correzione.Controls.Add(btnRielabora)
+        Dim chiudi As New Button With {.Text = "Chiudi", .Dock = DockStyle.Right, .Width = 80, .DialogResult = DialogResult.Cancel}
+        correzione.Controls.Add(chiudi)
+        CancelButton = chiudi
         Controls.Add(lvSMS)
         Controls.Add(correzione)
         elenca()
