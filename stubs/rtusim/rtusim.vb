@@ -104,19 +104,8 @@ Module rtusim
     End Sub
 
     ' ---------------------------------------------------------------- Modbus slave
-    Private Function crc16(ByVal b As IList(Of Byte), ByVal n As Integer) As Integer
-        Dim crc As Integer = &HFFFF
-        For i As Integer = 0 To n - 1
-            crc = crc Xor b(i)
-            For j As Integer = 1 To 8
-                If (crc And 1) <> 0 Then crc = (crc >> 1) Xor &HA001 Else crc >>= 1
-            Next
-        Next
-        Return crc
-    End Function
-
     Private Function chiudi(ByVal l As List(Of Byte)) As Byte()
-        Dim crc = crc16(l, l.Count)
+        Dim crc = Controlli.clsModbus.CRC16(l.ToArray(), l.Count)
         l.Add(CByte(crc And &HFF))
         l.Add(CByte(crc >> 8))
         Return l.ToArray()
@@ -129,7 +118,7 @@ Module rtusim
     ''' <summary>The reply to one request frame; Nothing for another slave or a bad CRC.</summary>
     Private Function modbus(ByVal q() As Byte) As Byte()
         If q.Length < 4 OrElse q(0) <> 1 Then Return Nothing
-        Dim crc = crc16(q, q.Length - 2)
+        Dim crc = Controlli.clsModbus.CRC16(q, q.Length - 2)
         If q(q.Length - 2) <> (crc And &HFF) OrElse q(q.Length - 1) <> (crc >> 8) Then Return Nothing
         Dim fc = q(1)
         Select Case fc
