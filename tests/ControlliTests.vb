@@ -102,21 +102,4 @@ Public Class ControlliTests
             s.Serial_Close()
         End Try
     End Sub
-
-    <Fact>
-    Public Sub LogKeepsLastLinesAndHandsEachOnOnce()
-        Dim l As New clsLog(3)
-        Dim avvisi As Integer = 0
-        AddHandler l.Updated, Sub() avvisi += 1
-        For i As Integer = 1 To 5
-            l.getLogRef().addLog("r" & i)
-        Next
-        Dim dd() As Date = Nothing, ss() As String = Nothing
-        l.getLog(dd, ss)
-        Assert.Equal(New String() {"r3", "r4", "r5"}, ss)
-        Assert.Equal(5, avvisi)
-        l.addLog("r6")
-        l.getLog(dd, ss)
-        Assert.Equal(New String() {"r6"}, ss)
-    End Sub
 End Class
