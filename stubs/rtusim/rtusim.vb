@@ -31,8 +31,11 @@ Module rtusim
         reg(9) = nRecord
         reg(10) = 12
         Dim th As New List(Of Thread)
-        If rtu <> "" Then th.Add(New Thread(Sub() servi(New Linea(rtu), False)))
-        If modem <> "" Then th.Add(New Thread(Sub() servi(New Linea(modem), True)))
+        ' The device ends are open before the start line is printed.
+        Dim lineaRtu = If(rtu <> "", New Linea(rtu), Nothing)
+        Dim lineaModem = If(modem <> "", New Linea(modem), Nothing)
+        If lineaRtu IsNot Nothing Then th.Add(New Thread(Sub() servi(lineaRtu, False)))
+        If lineaModem IsNot Nothing Then th.Add(New Thread(Sub() servi(lineaModem, True)))
         For Each t In th
             t.Start()
         Next

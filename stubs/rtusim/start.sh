@@ -22,4 +22,4 @@ for i in $(seq 50); do [ -e "$RTUSIM_LINK_RTU" ] && [ -e "$RTUSIM_DIR/modem" ] &
 RTUSIM_RTU="$RTUSIM_DIR/rtu" RTUSIM_MODEM="$RTUSIM_DIR/modem" RTUSIM_INBOX="$RTUSIM_INBOX" \
 RTUSIM_OUTBOX="$RTUSIM_OUTBOX" nohup mono "$here/bin/Debug/net48/rtusim.exe" > "$RTUSIM_DIR/rtusim.log" 2>&1 &
 echo $! >> "$RTUSIM_DIR/pids"
-sleep 1
+for i in $(seq 100); do grep -q "^rtusim: RTU" "$RTUSIM_DIR/rtusim.log" 2>/dev/null && break; sleep 0.1; done
