@@ -64,8 +64,15 @@ Module rtusim
             t.IsBackground = True
             t.Start()
         End Sub
+        ' A byte that Silenzio read and handed back.
+        Private rimesso As Integer = -1
         Function Leggi(ByVal timeoutMs As Integer) As Integer
             Dim b As Byte
+            If rimesso >= 0 Then
+                b = CByte(rimesso)
+                rimesso = -1
+                Return b
+            End If
             If coda.TryTake(b, timeoutMs) Then Return b
             Return -1
         End Function
@@ -79,8 +86,10 @@ Module rtusim
             End While
             Return l.ToArray()
         End Function
+        ''' <summary>True when nothing arrives for ms; a byte that does arrive stays to be read.</summary>
         Function Silenzio(ByVal ms As Integer) As Boolean
-            Return coda.Count = 0 AndAlso Leggi(ms) < 0
+            rimesso = Leggi(ms)
+            Return rimesso < 0
         End Function
         Sub Scrivi(ByVal b() As Byte)
             fs.Write(b, 0, b.Length)
