@@ -77,6 +77,11 @@ Public Class clsDBdatastore
         End Try
     End Function
 
+    ''' <summary>One statement with its values, for inserisci.</summary>
+    Private Shared Function riga(ByVal istruzione As String, ByVal ParamArray valori() As Object) As KeyValuePair(Of String, Object())
+        Return New KeyValuePair(Of String, Object())(istruzione, valori)
+    End Function
+
     Private Shared Function parametri(ByVal n As Integer) As String
         Dim p(n - 1) As String
         For i As Integer = 0 To n - 1
@@ -123,9 +128,9 @@ Public Class clsDBdatastore
         Dim righe As New List(Of KeyValuePair(Of String, Object()))
         Dim istruzione = "INSERT INTO PC_MINUTI (STAZIONE, DATAORA, AIN1_MIN, AIN1_MEDIA, AIN1_MAX, AIN2_MIN, AIN2_MEDIA, AIN2_MAX) VALUES (" & parametri(8) & ")"
         For n As Integer = 0 To f.mintNrecordInserted - 1
-            righe.Add(New KeyValuePair(Of String, Object())(istruzione, New Object() {staz.nome, f.mintTimeStamp(n).ToString(FormatoData),
+            righe.Add(riga(istruzione, staz.nome, f.mintTimeStamp(n).ToString(FormatoData),
                 scala(1, f.mintCanaleAnalogico1(3 * n)), scala(1, f.mintCanaleAnalogico1(3 * n + 1)), scala(1, f.mintCanaleAnalogico1(3 * n + 2)),
-                scala(2, f.mintCanaleAnalogico2(3 * n)), scala(2, f.mintCanaleAnalogico2(3 * n + 1)), scala(2, f.mintCanaleAnalogico2(3 * n + 2))}))
+                scala(2, f.mintCanaleAnalogico2(3 * n)), scala(2, f.mintCanaleAnalogico2(3 * n + 1)), scala(2, f.mintCanaleAnalogico2(3 * n + 2))))
         Next
         Return inserisci(righe)
     End Function
@@ -159,8 +164,8 @@ Public Class clsDBdatastore
         Dim istruzione = "INSERT INTO PC_CAMPIONI (STAZIONE, DATAORA, AIN1, AIN2) VALUES (" & parametri(4) & ")"
         For i As Integer = 0 To 16 * f.mintNrecordInserted - 1
             Dim t = New DateTime(1970, 1, 1).AddSeconds(f.mintTimeStamp(i))
-            righe.Add(New KeyValuePair(Of String, Object())(istruzione, New Object() {staz.nome, t.ToString(FormatoData),
-                scala(1, f.mintMisureIngressoAnalogico1(i)), scala(2, f.mintMisureIngressoAnalogico2(i))}))
+            righe.Add(riga(istruzione, staz.nome, t.ToString(FormatoData),
+                scala(1, f.mintMisureIngressoAnalogico1(i)), scala(2, f.mintMisureIngressoAnalogico2(i))))
         Next
         Return inserisci(righe)
     End Function
@@ -173,7 +178,7 @@ Public Class clsDBdatastore
         For Each v In val
             p.Add(v)
         Next
-        Return New KeyValuePair(Of String, Object())(istruzione, p.ToArray())
+        Return riga(istruzione, p.ToArray())
     End Function
 
     ''' <summary>
@@ -209,8 +214,8 @@ Public Class clsDBdatastore
 
     Public Function insert_PC_EV(ByRef d As clsPCsms) As Boolean
         Dim istruzione = "INSERT INTO PC_EVENTI (STAZIONE, DATAORA, EVENTO, CANALE_ONOFF, BATTERIA_SCARICA, STATO_RTU) VALUES (" & parametri(6) & ")"
-        Return inserisci(New List(Of KeyValuePair(Of String, Object())) From {New KeyValuePair(Of String, Object())(istruzione,
-            New Object() {staz.nome, d.timestamp.ToString(FormatoData), d.evento, If(d.canaleONOFF, 1, 0), If(d.batteriaScarica, 1, 0), If(d.statoRTU, 1, 0)})})
+        Return inserisci(New List(Of KeyValuePair(Of String, Object())) From {riga(istruzione,
+            staz.nome, d.timestamp.ToString(FormatoData), d.evento, If(d.canaleONOFF, 1, 0), If(d.batteriaScarica, 1, 0), If(d.statoRTU, 1, 0))})
     End Function
 
     ''' <summary>The SMS's time: the modem's stamp ("yy/MM/dd,HH:mm:ss+zz") or a stored one.</summary>
@@ -227,8 +232,8 @@ Public Class clsDBdatastore
 
     Private Function insertSMS(ByRef s As clsSMS) As Boolean
         Dim istruzione = "INSERT INTO SMS_NON_GESTITI (DATAORA, MITTENTE, INDICE, MESSAGGIO) VALUES (" & parametri(4) & ")"
-        Return inserisci(New List(Of KeyValuePair(Of String, Object())) From {New KeyValuePair(Of String, Object())(istruzione,
-            New Object() {dataSMS(s), If(s.sender, ""), s.index, If(s.message, "")})})
+        Return inserisci(New List(Of KeyValuePair(Of String, Object())) From {riga(istruzione,
+            dataSMS(s), If(s.sender, ""), s.index, If(s.message, ""))})
     End Function
 
     ''' <summary>An SMS as the modem gave it, kept because it was not recognised.</summary>
@@ -267,8 +272,7 @@ Public Class clsDBdatastore
     End Function
 
     Public Function delete_SMSnonGestito(ByRef s As clsSMS) As Boolean
-        Return inserisci(New List(Of KeyValuePair(Of String, Object())) From {New KeyValuePair(Of String, Object())(
-            "DELETE FROM SMS_NON_GESTITI WHERE ID = @p0", New Object() {s.index})})
+        Return inserisci(New List(Of KeyValuePair(Of String, Object())) From {riga("DELETE FROM SMS_NON_GESTITI WHERE ID = @p0", s.index)})
     End Function
 
     ''' <summary>
