@@ -142,25 +142,23 @@ Partial Public Class ucProgetto
         txtSMTP_to.Text = String.Join(";", destinatari)
     End Sub
 
-    Private Sub chkFTPinvio_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkFTPinvio.CheckedChanged
-        Dim abil As Boolean = chkFTPinvio.Checked
-        For Each c As Control In New Control() {txtFTP_address, txtFTP_server, txtFTP_user, txtFTP_psw, txtFTP_tcpPort, txtFTP_path, chkStazSendFileDelay, numStazSendFileDelay}
-            c.Enabled = abil
+    ''' <summary>The fields of one sending mode, enabled while that mode is on.</summary>
+    Private Shared Sub abilita(ByVal b As Boolean, ByVal ParamArray campi() As Control)
+        For Each c In campi
+            c.Enabled = b
         Next
+    End Sub
+
+    Private Sub chkFTPinvio_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkFTPinvio.CheckedChanged
+        abilita(chkFTPinvio.Checked, txtFTP_address, txtFTP_server, txtFTP_user, txtFTP_psw, txtFTP_tcpPort, txtFTP_path, chkStazSendFileDelay, numStazSendFileDelay)
     End Sub
 
     Private Sub chkSMTPinvio_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkSMTPinvio.CheckedChanged
-        Dim abil As Boolean = chkSMTPinvio.Checked
-        For Each c As Control In New Control() {txtSMTP_server, txtSMTP_user, txtSMTP_psw, txtSMTP_sender, txtSMTP_to, txtSMTP_cc, txtSMTP_tcpPort, btnStazioneAddEmailDS}
-            c.Enabled = abil
-        Next
+        abilita(chkSMTPinvio.Checked, txtSMTP_server, txtSMTP_user, txtSMTP_psw, txtSMTP_sender, txtSMTP_to, txtSMTP_cc, txtSMTP_tcpPort, btnStazioneAddEmailDS)
     End Sub
 
     Private Sub chkStazionePop3Enable_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles chkStazionePop3Enable.CheckedChanged
-        Dim abil As Boolean = chkStazionePop3Enable.Checked
-        For Each c As Control In New Control() {txtPOP3_server, txtPOP3_user, txtPOP3_psw, txtPOP3_tcpPort, numPOP3delayLettura}
-            c.Enabled = abil
-        Next
+        abilita(chkStazionePop3Enable.Checked, txtPOP3_server, txtPOP3_user, txtPOP3_psw, txtPOP3_tcpPort, numPOP3delayLettura)
     End Sub
 
     Private Sub cmbOperatoreGPRS_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles cmbOperatoreGPRS.SelectedIndexChanged
