@@ -238,7 +238,7 @@ Partial Class ucProgetto
         Me.lvStazioni.Items.AddRange(New System.Windows.Forms.ListViewItem() {CType(resources.GetObject("lvStazioni.Items"), System.Windows.Forms.ListViewItem)})
         Me.lvStazioni.MultiSelect = False
         Me.lvStazioni.Name = "lvStazioni"
-        Me.lvStazioni.Sorting = System.Windows.Forms.SortOrder.Ascending
+        Me.lvStazioni.Sorting = System.Windows.Forms.SortOrder.None
         Me.lvStazioni.UseCompatibleStateImageBehavior = False
         Me.lvStazioni.View = System.Windows.Forms.View.Details
         resources.ApplyResources(Me.Nome, "Nome")

@@ -156,6 +156,30 @@ Public Class ConfiguratorTests
     End Sub
 
     <Fact>
+    Public Sub EachRowActsOnTheStationItNames()
+        Dim p = nuovoProgetto(0)
+        Dim dir = IO.Path.GetDirectoryName(p.filename)
+        p.addStazionePath(salvaStazione(dir, "Zulu", "5"))
+        p.addStazionePath(salvaStazione(dir, "Alfa", "6"))
+        p.addStazionePath(salvaStazione(dir, "Mike", "7"))
+        Assert.True(p.save(p.filename, "it"))
+        apriProgetto(p.filename)
+        cfg.lvStazioni.Items.Cast(Of ListViewItem)().Single(Function(r) r.Text = "Mike").Selected = True
+        Application.DoEvents()
+        cfg.btnStazioneInvia.PerformClick()
+        cfg.btnStazioneInviaLocaleCFGcompleta.PerformClick()
+        Assert.Empty(visti)
+        Dim s = apri(LinkRTU, 300)
+        Try
+            Dim m As New Controlli.clsModbus
+            m.Modbus_setSerial(s)
+            Assert.Equal(7, m.Read_Holding_Registers(1000, 1)(0))
+        Finally
+            s.Serial_Close()
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RemoteDateAndSmsCommandsGoThroughTheModem()
         If File.Exists(Outbox) Then File.Delete(Outbox)
         Dim p = nuovoProgetto(1)
