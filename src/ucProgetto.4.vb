@@ -56,9 +56,9 @@ Partial Public Class ucProgetto
         End If
     End Sub
     Private Function inProgetto() As Boolean
-        ' This relies on the order of the ucStato values: every state up to and including workDir
-        ' counts as a project page, and later states are station pages.
-        Return stato <= ucStato.workDir
+        ' Every state up to and including workDir is a project page, and so is the datastore's
+        ' mailbox page at the end of the table; the other states are station pages.
+        Return stato <= ucStato.workDir OrElse stato = StatiUI.PaginaPOP3ds
     End Function
     Private Function salvareProgettoStazione() As Boolean
         If (inProgetto()) Then

@@ -246,7 +246,7 @@ Partial Public Class ucProgetto
     End If
     copyFromStaz(r)
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
-    stazioneAzzeraLocale()
+    stazioneAddMin()
   End Sub
   Private Sub abilitaStazioneFR(ByVal b As Boolean)
     gbStazioneFR.Enabled = b
@@ -320,6 +320,7 @@ Partial Public Class ucProgetto
     Dim s As String() = {}
     mOperazioniProgetto.getLogModem(d, s)
     For i As Integer = 0 To s.Length - 1
+      frmMain.addLog(d(i), s(i))
     Next
   End Sub
   ''' <summary>

@@ -139,7 +139,7 @@ Partial Public Class ucProgetto
             destinatari.Add(d.Trim())
         Next
         If Not destinatari.Contains(indirizzo) Then destinatari.Add(indirizzo)
-        txtSMTP_to.Text = String.Join(";", destinatari)
+        txtSMTP_to.Text = String.Join(",", destinatari)
     End Sub
 
     ''' <summary>The fields of one sending mode, enabled while that mode is on.</summary>

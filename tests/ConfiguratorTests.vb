@@ -156,6 +156,43 @@ Public Class ConfiguratorTests
     End Sub
 
     <Fact>
+    Public Sub DatastoreMailboxPageIsAProjectPage()
+        Dim p = nuovoProgetto(0)
+        apriProgetto(p.filename)
+        cfg.btnIndietro.PerformClick()
+        cfg.btnIndietro.PerformClick()
+        Assert.Equal(ucProgetto.StatiUI.PaginaPOP3ds, CType(stato(), ucProgetto.StatiUI))
+        cfg.txtPOP3emailAddr.Text = "datastore@example.org"
+        cfg.btnSalva.PerformClick()
+        Assert.Equal(New String() {MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_salvareProgettoQ}, visti)
+        Assert.True(p.load(p.filename))
+        Assert.Equal("datastore@example.org", p.pop3addr)
+        cfg.btnHome.PerformClick()
+        Assert.Equal(ucProgetto.StatiUI.PaginaWorkDir, CType(stato(), ucProgetto.StatiUI))
+    End Sub
+
+    <Fact>
+    Public Sub MailRecipientsSurviveSaveAndReload()
+        Dim p = nuovoProgetto(1)
+        p.pop3addr = "datastore@example.org"
+        Assert.True(p.save(p.filename, "it"))
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneEdit.PerformClick()
+        While stato() <> ucProgetto.StatiUI.PaginaStazioneModemSMTP
+            cfg.btnAvanti.PerformClick()
+        End While
+        cfg.chkSMTPinvio.Checked = True
+        cfg.txtSMTP_to.Text = "uno@example.org;due@example.org"
+        cfg.btnStazioneAddEmailDS.PerformClick()
+        cfg.btnSalva.PerformClick()
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneEdit.PerformClick()
+        Assert.Equal("uno@example.org,due@example.org,datastore@example.org", cfg.txtSMTP_to.Text)
+    End Sub
+
+    <Fact>
     Public Sub EachRowActsOnTheStationItNames()
         Dim p = nuovoProgetto(0)
         Dim dir = IO.Path.GetDirectoryName(p.filename)
