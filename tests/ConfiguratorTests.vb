@@ -144,16 +144,21 @@ Public Class ConfiguratorTests
         cfg.btnStazioneTestGPferma.PerformClick()
         Assert.Empty(visti.Where(Function(m) m <> MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_okAzzera))
 
+        Assert.Equal(110, registroRTU(3000))
+        Assert.Equal(CInt(CType(CType(p.stazioni(0), clsRTUds).cfg.mCfg, clsRTUcfgPC).codRTU), registroRTU(1000))
+    End Sub
+
+    ''' <summary>One holding register of the stand-in RTU, read over the local link.</summary>
+    Private Shared Function registroRTU(ByVal indirizzo As Integer) As Integer
         Dim s = apri(LinkRTU, 300)
         Try
             Dim m As New Controlli.clsModbus
             m.Modbus_setSerial(s)
-            Assert.Equal(110, m.Read_Holding_Registers(3000, 1)(0))
-            Assert.Equal(CInt(CType(CType(p.stazioni(0), clsRTUds).cfg.mCfg, clsRTUcfgPC).codRTU), m.Read_Holding_Registers(1000, 1)(0))
+            Return m.Read_Holding_Registers(indirizzo, 1)(0)
         Finally
             s.Serial_Close()
         End Try
-    End Sub
+    End Function
 
     <Fact>
     Public Sub DatastoreMailboxPageIsAProjectPage()
@@ -206,14 +211,7 @@ Public Class ConfiguratorTests
         cfg.btnStazioneInvia.PerformClick()
         cfg.btnStazioneInviaLocaleCFGcompleta.PerformClick()
         Assert.Empty(visti)
-        Dim s = apri(LinkRTU, 300)
-        Try
-            Dim m As New Controlli.clsModbus
-            m.Modbus_setSerial(s)
-            Assert.Equal(7, m.Read_Holding_Registers(1000, 1)(0))
-        Finally
-            s.Serial_Close()
-        End Try
+        Assert.Equal(7, registroRTU(1000))
     End Sub
 
     <Fact>
