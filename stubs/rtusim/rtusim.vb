@@ -47,14 +47,16 @@ Module rtusim
 
     ''' <summary>One device end: bytes read by a thread of its own, taken with a timeout.</summary>
     Private Class Linea
-        Private ReadOnly fs As FileStream
+        Private ReadOnly fsLettura As FileStream
+        Private ReadOnly fsScrittura As FileStream
         Private ReadOnly coda As New BlockingCollection(Of Byte)
         Sub New(ByVal percorso As String)
-            fs = New FileStream(percorso, FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+            fsLettura = New FileStream(percorso, FileMode.Open, FileAccess.Read, FileShare.ReadWrite, 1)
+            fsScrittura = New FileStream(percorso, FileMode.Open, FileAccess.Write, FileShare.ReadWrite, 1)
             Dim t As New Thread(Sub()
                                     Dim b(1023) As Byte
                                     While True
-                                        Dim n = fs.Read(b, 0, b.Length)
+                                        Dim n = fsLettura.Read(b, 0, b.Length)
                                         If n <= 0 Then Thread.Sleep(10)
                                         For i As Integer = 0 To n - 1
                                             coda.Add(b(i))
@@ -92,8 +94,8 @@ Module rtusim
             Return rimesso < 0
         End Function
         Sub Scrivi(ByVal b() As Byte)
-            fs.Write(b, 0, b.Length)
-            fs.Flush()
+            fsScrittura.Write(b, 0, b.Length)
+            fsScrittura.Flush()
         End Sub
         Sub Scrivi(ByVal s As String)
             Scrivi(Encoding.ASCII.GetBytes(s))
