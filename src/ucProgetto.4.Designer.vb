@@ -676,10 +676,12 @@ Partial Class ucProgetto
         resources.ApplyResources(Me.numStazioneAIN1fuoriSogliaMin, "numStazioneAIN1fuoriSogliaMin")
         Me.numStazioneAIN1fuoriSogliaMin.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
         Me.numStazioneAIN1fuoriSogliaMin.Name = "numStazioneAIN1fuoriSogliaMin"
+        Me.cmbStazioneAIN1fs.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStazioneAIN1fs.FormattingEnabled = True
         Me.cmbStazioneAIN1fs.Items.AddRange(New Object() {resources.GetString("cmbStazioneAIN1fs.Items"), resources.GetString("cmbStazioneAIN1fs.Items1"), resources.GetString("cmbStazioneAIN1fs.Items2")})
         resources.ApplyResources(Me.cmbStazioneAIN1fs, "cmbStazioneAIN1fs")
         Me.cmbStazioneAIN1fs.Name = "cmbStazioneAIN1fs"
+        Me.cmbStazioneAIN1canaleAD.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStazioneAIN1canaleAD.FormattingEnabled = True
         Me.cmbStazioneAIN1canaleAD.Items.AddRange(New Object() {resources.GetString("cmbStazioneAIN1canaleAD.Items"), resources.GetString("cmbStazioneAIN1canaleAD.Items1")})
         resources.ApplyResources(Me.cmbStazioneAIN1canaleAD, "cmbStazioneAIN1canaleAD")
@@ -770,6 +772,7 @@ Partial Class ucProgetto
         resources.ApplyResources(Me.numStazioneAIN2fuoriSogliaMin, "numStazioneAIN2fuoriSogliaMin")
         Me.numStazioneAIN2fuoriSogliaMin.Maximum = New Decimal(New Integer() {65535, 0, 0, 0})
         Me.numStazioneAIN2fuoriSogliaMin.Name = "numStazioneAIN2fuoriSogliaMin"
+        Me.cmbStazioneAIN2canaleAD.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStazioneAIN2canaleAD.FormattingEnabled = True
         Me.cmbStazioneAIN2canaleAD.Items.AddRange(New Object() {resources.GetString("cmbStazioneAIN2canaleAD.Items"), resources.GetString("cmbStazioneAIN2canaleAD.Items1")})
         resources.ApplyResources(Me.cmbStazioneAIN2canaleAD, "cmbStazioneAIN2canaleAD")
@@ -791,6 +794,7 @@ Partial Class ucProgetto
         Me.numStazioneAIN2offset.Name = "numStazioneAIN2offset"
         resources.ApplyResources(Me.txtStazioneAIN2unit, "txtStazioneAIN2unit")
         Me.txtStazioneAIN2unit.Name = "txtStazioneAIN2unit"
+        Me.cmbStazioneAIN2fs.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStazioneAIN2fs.FormattingEnabled = True
         Me.cmbStazioneAIN2fs.Items.AddRange(New Object() {resources.GetString("cmbStazioneAIN2fs.Items"), resources.GetString("cmbStazioneAIN2fs.Items1"), resources.GetString("cmbStazioneAIN2fs.Items2")})
         resources.ApplyResources(Me.cmbStazioneAIN2fs, "cmbStazioneAIN2fs")

@@ -133,6 +133,7 @@ Partial Class ucProgetto
         '
         'cmbStazioneTipoBatteria
         '
+        Me.cmbStazioneTipoBatteria.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStazioneTipoBatteria.FormattingEnabled = True
         Me.cmbStazioneTipoBatteria.Items.AddRange(New Object() {resources.GetString("cmbStazioneTipoBatteria.Items"), resources.GetString("cmbStazioneTipoBatteria.Items1")})
         resources.ApplyResources(Me.cmbStazioneTipoBatteria, "cmbStazioneTipoBatteria")
@@ -197,6 +198,7 @@ Partial Class ucProgetto
         '
         'cmbOperatoreTelefonico
         '
+        Me.cmbOperatoreTelefonico.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbOperatoreTelefonico.FormattingEnabled = True
         Me.cmbOperatoreTelefonico.Items.AddRange(New Object() {resources.GetString("cmbOperatoreTelefonico.Items"), resources.GetString("cmbOperatoreTelefonico.Items1"), resources.GetString("cmbOperatoreTelefonico.Items2"), resources.GetString("cmbOperatoreTelefonico.Items3"), resources.GetString("cmbOperatoreTelefonico.Items4")})
         resources.ApplyResources(Me.cmbOperatoreTelefonico, "cmbOperatoreTelefonico")
@@ -692,6 +694,7 @@ Partial Class ucProgetto
         '
         'cmbStazionePosto2nmis
         '
+        Me.cmbStazionePosto2nmis.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStazionePosto2nmis.FormattingEnabled = True
         Me.cmbStazionePosto2nmis.Items.AddRange(New Object() {resources.GetString("cmbStazionePosto2nmis.Items"), resources.GetString("cmbStazionePosto2nmis.Items1"), resources.GetString("cmbStazionePosto2nmis.Items2")})
         resources.ApplyResources(Me.cmbStazionePosto2nmis, "cmbStazionePosto2nmis")
@@ -725,6 +728,7 @@ Partial Class ucProgetto
         '
         'cmbStazionePosto1nmis
         '
+        Me.cmbStazionePosto1nmis.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbStazionePosto1nmis.FormattingEnabled = True
         Me.cmbStazionePosto1nmis.Items.AddRange(New Object() {resources.GetString("cmbStazionePosto1nmis.Items"), resources.GetString("cmbStazionePosto1nmis.Items1"), resources.GetString("cmbStazionePosto1nmis.Items2")})
         resources.ApplyResources(Me.cmbStazionePosto1nmis, "cmbStazionePosto1nmis")
@@ -1277,6 +1281,7 @@ Partial Class ucProgetto
         '
         'cmbOperatoreGPRS
         '
+        Me.cmbOperatoreGPRS.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.cmbOperatoreGPRS.FormattingEnabled = True
         Me.cmbOperatoreGPRS.Items.AddRange(New Object() {resources.GetString("cmbOperatoreGPRS.Items"), resources.GetString("cmbOperatoreGPRS.Items1"), resources.GetString("cmbOperatoreGPRS.Items2"), resources.GetString("cmbOperatoreGPRS.Items3"), resources.GetString("cmbOperatoreGPRS.Items4")})
         resources.ApplyResources(Me.cmbOperatoreGPRS, "cmbOperatoreGPRS")

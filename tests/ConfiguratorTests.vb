@@ -214,6 +214,39 @@ Public Class ConfiguratorTests
         Assert.Equal(7, registroRTU(1000))
     End Sub
 
+    ''' <summary>A key pressed on a control, handed on as the message loop hands it.</summary>
+    Private Shared Sub premi(ByVal c As Control, ByVal tasto As Keys)
+        Dim wndProc = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        ' WM_KEYDOWN, WM_CHAR (only a key that types a character) and WM_KEYUP.
+        Dim messaggi = If(tasto = Keys.Return, New Integer() {&H100, &H102, &H101}, New Integer() {&H100, &H101})
+        For Each msg In messaggi
+            Dim m = Message.Create(c.Handle, msg, New IntPtr(tasto), IntPtr.Zero)
+            If Not c.PreProcessMessage(m) Then wndProc.Invoke(c, New Object() {m})
+        Next
+        Application.DoEvents()
+    End Sub
+
+    <Fact>
+    Public Sub ScaleChosenWithTheKeyboardIsSavedWithTheStation()
+        Dim p = nuovoProgetto(1)
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneEdit.PerformClick()
+        While stato() <> ucProgetto.StatiUI.PaginaStazioneAIN1
+            cfg.btnAvanti.PerformClick()
+        End While
+        cfg.cmbStazioneAIN1fs.Focus()
+        premi(cfg.cmbStazioneAIN1fs, Keys.Down)
+        premi(cfg.cmbStazioneAIN1fs, Keys.Return)
+        Assert.Equal(1, cfg.cmbStazioneAIN1fs.SelectedIndex)
+        cfg.btnSalva.PerformClick()
+        Assert.DoesNotContain(MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_erroreSalvareStazione, visti)
+        apriProgetto(p.filename)
+        scegliStazione(0)
+        cfg.btnStazioneEdit.PerformClick()
+        Assert.Equal(1, cfg.cmbStazioneAIN1fs.SelectedIndex)
+    End Sub
+
     <Fact>
     Public Sub RemoteDateAndSmsCommandsGoThroughTheModem()
         If File.Exists(Outbox) Then File.Delete(Outbox)
