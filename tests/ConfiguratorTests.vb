@@ -43,6 +43,16 @@ Public Class ConfiguratorTests
         Application.DoEvents()
     End Sub
 
+    ''' <summary>The project opened, its first station edited, and Avanti pressed up to pagina.</summary>
+    Private Sub modificaStazione(ByVal filename As String, ByVal pagina As ucProgetto.StatiUI)
+        apriProgetto(filename)
+        scegliStazione(0)
+        cfg.btnStazioneEdit.PerformClick()
+        While stato() <> pagina
+            cfg.btnAvanti.PerformClick()
+        End While
+    End Sub
+
     <Fact>
     Public Sub ProjectAndStationAreMadeThroughThePages()
         Dim dir = nuovaCartella()
@@ -181,19 +191,12 @@ Public Class ConfiguratorTests
         Dim p = nuovoProgetto(1)
         p.pop3addr = "datastore@example.org"
         Assert.True(p.save(p.filename, "it"))
-        apriProgetto(p.filename)
-        scegliStazione(0)
-        cfg.btnStazioneEdit.PerformClick()
-        While stato() <> ucProgetto.StatiUI.PaginaStazioneModemSMTP
-            cfg.btnAvanti.PerformClick()
-        End While
+        modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneModemSMTP)
         cfg.chkSMTPinvio.Checked = True
         cfg.txtSMTP_to.Text = "uno@example.org;due@example.org"
         cfg.btnStazioneAddEmailDS.PerformClick()
         cfg.btnSalva.PerformClick()
-        apriProgetto(p.filename)
-        scegliStazione(0)
-        cfg.btnStazioneEdit.PerformClick()
+        modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneModemSMTP)
         Assert.Equal("uno@example.org,due@example.org,datastore@example.org", cfg.txtSMTP_to.Text)
     End Sub
 
@@ -229,21 +232,14 @@ Public Class ConfiguratorTests
     <Fact>
     Public Sub ScaleChosenWithTheKeyboardIsSavedWithTheStation()
         Dim p = nuovoProgetto(1)
-        apriProgetto(p.filename)
-        scegliStazione(0)
-        cfg.btnStazioneEdit.PerformClick()
-        While stato() <> ucProgetto.StatiUI.PaginaStazioneAIN1
-            cfg.btnAvanti.PerformClick()
-        End While
+        modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneAIN1)
         cfg.cmbStazioneAIN1fs.Focus()
         premi(cfg.cmbStazioneAIN1fs, Keys.Down)
         premi(cfg.cmbStazioneAIN1fs, Keys.Return)
         Assert.Equal(1, cfg.cmbStazioneAIN1fs.SelectedIndex)
         cfg.btnSalva.PerformClick()
         Assert.DoesNotContain(MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_erroreSalvareStazione, visti)
-        apriProgetto(p.filename)
-        scegliStazione(0)
-        cfg.btnStazioneEdit.PerformClick()
+        modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneAIN1)
         Assert.Equal(1, cfg.cmbStazioneAIN1fs.SelectedIndex)
     End Sub
 
