@@ -391,9 +391,8 @@ Public Class clsDSth
     End Function
     ''' <summary>
     ''' Expects "&lt;one char&gt;&lt;date&gt;,&lt;time...&gt;": the first character is dropped and
-    ''' the first 8 characters of the time are kept. The date is parsed by CDate under the current
-    ''' culture, passes through yy/MM/dd and comes back as dd/MM/yyyy. Any failure returns
-    ''' DateTime(0) as text.
+    ''' the first 8 characters of the time are kept. The date is read as yy/MM/dd whatever the
+    ''' culture and comes back as dd/MM/yyyy. Any failure returns DateTime(0) as text.
     ''' </summary>
     Public Function getDate(ByVal ts As String) As String
         Try
@@ -402,8 +401,8 @@ Public Class clsDSth
             Dim t As String() = New String(1) {}
             t = Split(ts, ",")
             ora = t(1).Substring(0, 8)
-            data = Format(CDate(t(0).Substring(1)), "yy/MM/dd")
-            data = Format(CDate(data), "dd/MM/yyyy")
+            Dim giorno As Date = DateTime.ParseExact(t(0).Substring(1), "yy/MM/dd", Globalization.CultureInfo.InvariantCulture)
+            data = Format(giorno, "dd/MM/yyyy")
             Return data & " " & ora
         Catch ex As Exception
             Dim d As New DateTime(0)

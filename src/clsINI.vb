@@ -97,7 +97,7 @@ Public Class clsINI
                 If Key.StartsWith("[") Then
                     LaSection = getSezione(Key)
                     ' Skipping here keeps the header line from being tested for "=".
-                    If LaSection = SectionName Then Flg = True : Continue For
+                    Flg = (LaSection = SectionName) : Continue For
                 End If
                 If Flg Then
                     J = Key.IndexOf("=")

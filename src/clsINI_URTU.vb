@@ -60,10 +60,10 @@ Public Class clsINI_URTU
   {"CONFIGURAZIONE TOTALIZZATORE 3 uRTU", "UNITA' DI MISURA", "uRTU TOTALIZER 3 SETTINGS", "MEASURE UNIT", "", ""},
   {"CONFIGURAZIONE TOTALIZZATORE 4 uRTU", "DESCRIZIONE", "uRTU TOTALIZER 4 SETTINGS", "DESCRIPTION", "", ""},
   {"CONFIGURAZIONE TOTALIZZATORE 4 uRTU", "UNITA' DI MISURA", "uRTU TOTALIZER 4 SETTINGS", "MEASURE UNIT", "", ""},
-                 {"CONFIGURAZIONE INTEGRATORE 1 uRTU", "UNITA' TEMPORALE", "uRTU ANALOG TOTALIZER 1 SETTINGS", "TIME UNIT", "", ""},
-  {"CONFIGURAZIONE INTEGRATORE 1 uRTU", "FONDO SCALA", "uRTU ANALOG TOTALIZER 1 SETTINGS", "FULL SCALE", "", ""},
-  {"CONFIGURAZIONE INTEGRATORE 2 uRTU", "UNITA' TEMPORALE", "uRTU ANALOG TOTALIZER 2 SETTINGS", "TIME UNIT", "", ""},
-  {"CONFIGURAZIONE INTEGRATORE 2 uRTU", "FONDO SCALA", "uRTU ANALOG TOTALIZER 2 SETTINGS", "FULL SCALE", "", ""}}
+                 {"CONFIGURAZIONE INTEGRATORE 1 uRTU", "UNITA' TEMPORALE", "uRTU ANALOG TOTALIZER 1 SETTINGS", "TIME UNIT", "0", "0"},
+  {"CONFIGURAZIONE INTEGRATORE 1 uRTU", "FONDO SCALA", "uRTU ANALOG TOTALIZER 1 SETTINGS", "FULL SCALE", "0", "0"},
+  {"CONFIGURAZIONE INTEGRATORE 2 uRTU", "UNITA' TEMPORALE", "uRTU ANALOG TOTALIZER 2 SETTINGS", "TIME UNIT", "0", "0"},
+  {"CONFIGURAZIONE INTEGRATORE 2 uRTU", "FONDO SCALA", "uRTU ANALOG TOTALIZER 2 SETTINGS", "FULL SCALE", "0", "0"}}
 
     ''' <summary>
     ''' Returns False and leaves culturaId unchanged when the stored language is missing or not "it"
@@ -147,8 +147,8 @@ Public Class clsINI_URTU
     ''' <summary>
     ''' The file always stores a point as the separator, and CDbl parses with the thread culture, so
     ''' the point becomes that culture's separator first. For example, "12.500" under Italian
-    ''' becomes "12,500", which gives 12.5. An empty value makes CDbl throw, and the analog
-    ''' totalizer keys read as empty when missing.
+    ''' becomes "12,500", which gives 12.5. An empty value makes CDbl throw; a missing key reads as
+    ''' its default in keys.
     ''' </summary>
     Private Function toDouble(ByVal s As String) As Double
 

@@ -1342,12 +1342,12 @@ Public Class clsModbusPC
                 v2(i) = 0
             Next
             'suddivide eventualmente su più registri la stringa d'invio
-            If mPC.smtp_server.Length > 128 Then
+            If mPC.smtp_server.Length > 127 Then
                 'scrive entrambi i registri
-                antiToStr(v1, mPC.smtp_server.Substring(0, 128))
-                ' Text from index 128 on goes to the second block, which holds at most 127
+                antiToStr(v1, mPC.smtp_server.Substring(0, 127))
+                ' Text from index 127 on goes to the second block, which holds at most 127
                 ' characters.
-                antiToStr(v2, mPC.smtp_server.Substring(128))
+                antiToStr(v2, mPC.smtp_server.Substring(127))
             Else
                 'scrive il primo registro
                 antiToStr(v1, mPC.smtp_server)
@@ -1398,10 +1398,10 @@ Public Class clsModbusPC
                 v2(i) = 0
             Next
             'suddivide eventualmente su più registri la stringa d'invio
-            If mPC.smtp_sender.Length > 128 Then
+            If mPC.smtp_sender.Length > 127 Then
                 'scrive entrambi i registri
-                antiToStr(v1, mPC.smtp_sender.Substring(0, 128))
-                antiToStr(v2, mPC.smtp_sender.Substring(128))
+                antiToStr(v1, mPC.smtp_sender.Substring(0, 127))
+                antiToStr(v2, mPC.smtp_sender.Substring(127))
             Else
                 'scrive il primo registro
                 antiToStr(v1, mPC.smtp_sender)
@@ -1452,10 +1452,10 @@ Public Class clsModbusPC
                 v2(i) = 0
             Next
             'suddivide eventualmente su più registri la stringa d'invio
-            If mPC.smtp_to.Length > 128 Then
+            If mPC.smtp_to.Length > 127 Then
                 'scrive entrambi i registri
-                antiToStr(v1, mPC.smtp_to.Substring(0, 128))
-                antiToStr(v2, mPC.smtp_to.Substring(128))
+                antiToStr(v1, mPC.smtp_to.Substring(0, 127))
+                antiToStr(v2, mPC.smtp_to.Substring(127))
             Else
                 'scrive il primo registro
                 antiToStr(v1, mPC.smtp_to)
@@ -1506,10 +1506,10 @@ Public Class clsModbusPC
                 v2(i) = 0
             Next
             'suddivide eventualmente su più registri la stringa d'invio
-            If mPC.smtp_cc.Length > 128 Then
+            If mPC.smtp_cc.Length > 127 Then
                 'scrive entrambi i registri
-                antiToStr(v1, mPC.smtp_cc.Substring(0, 128))
-                antiToStr(v2, mPC.smtp_cc.Substring(128))
+                antiToStr(v1, mPC.smtp_cc.Substring(0, 127))
+                antiToStr(v2, mPC.smtp_cc.Substring(127))
             Else
                 'scrive il primo registro
                 antiToStr(v1, mPC.smtp_cc)
@@ -1594,10 +1594,10 @@ Public Class clsModbusPC
                 v2(i) = 0
             Next
             'suddivide eventualmente su più registri la stringa d'invio
-            If mPC.ftp_address.Length > 128 Then
+            If mPC.ftp_address.Length > 127 Then
                 'scrive entrambi i registri
-                antiToStr(v1, mPC.ftp_address.Substring(0, 128))
-                antiToStr(v2, mPC.ftp_address.Substring(128))
+                antiToStr(v1, mPC.ftp_address.Substring(0, 127))
+                antiToStr(v2, mPC.ftp_address.Substring(127))
             Else
                 'scrive il primo registro
                 antiToStr(v1, mPC.ftp_address)
@@ -1680,10 +1680,10 @@ Public Class clsModbusPC
                 v2(i) = 0
             Next
             'suddivide eventualmente su più registri la stringa d'invio
-            If mPC.pop3_server.Length > 128 Then
+            If mPC.pop3_server.Length > 127 Then
                 'scrive entrambi i registri
-                antiToStr(v1, mPC.pop3_server.Substring(0, 128))
-                antiToStr(v2, mPC.pop3_server.Substring(128))
+                antiToStr(v1, mPC.pop3_server.Substring(0, 127))
+                antiToStr(v2, mPC.pop3_server.Substring(127))
             Else
                 'scrive il primo registro
                 antiToStr(v1, mPC.pop3_server)

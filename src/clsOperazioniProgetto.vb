@@ -166,7 +166,9 @@ Public Class clsOperazioniProgetto
                 stato = stati.Remoto
                 Return True
             Else
-                ' On ID mismatch the call is hung up before the port is closed.
+                ' On ID mismatch the call is hung up, with the modem receive handler on again as in
+                ' disconnettiRemoto, before the port is closed.
+                mModem.EnableRxHandler(True)
                 mModem.Disconnetti()
                 'seriale
                 If Not (mCom Is Nothing) Then
@@ -211,6 +213,9 @@ Public Class clsOperazioniProgetto
         Catch ex As Exception
             ' Only this connect routine logs the exception before returning False.
             mLog.addLog(ex.ToString)
+            If Not (mCom Is Nothing) Then
+                mCom.Serial_Close()
+            End If
             Return False
         End Try
     End Function

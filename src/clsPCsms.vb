@@ -167,8 +167,8 @@ Public Class clsPCsms
             rtu_cfg.tipo = staz.tipo
             anaSlot(ind) = ana
 
-            ' Only the mean goes through toRegister. The mean always uses the first scaling,
-            ' whatever ana is.
+            ' Only the mean goes through toRegister. Like the rest of the block, the mean of the
+            ' second channel (ana 1) takes the second scaling, set again below.
             media_ain1(ind) = staz.cfg.scaling1(rtu_cfg.scaling1(toRegister(Integer.Parse(msg.Substring(0, 6)))))
             nout_soglia_min_ain1(ind) = Integer.Parse(msg.Substring(6, 6))
             tout_soglia_min_ain1(ind) = Integer.Parse(msg.Substring(12, 6))
@@ -184,6 +184,7 @@ Public Class clsPCsms
                 sqm_ora_max_ain1(ind) = staz.cfg.scaling1sqm(Integer.Parse(msg.Substring(60, 6)))
                 sqm_giorno_ain1(ind) = staz.cfg.scaling1sqm(Integer.Parse(msg.Substring(66, 6)))
             Else
+                media_ain1(ind) = staz.cfg.scaling2(rtu_cfg.scaling2(toRegister(Integer.Parse(msg.Substring(0, 6)))))
                 media_minuto_min_ain1(ind) = staz.cfg.scaling2(rtu_cfg.scaling2(Integer.Parse(msg.Substring(30, 6))))
                 media_minuto_max_ain1(ind) = staz.cfg.scaling2(rtu_cfg.scaling2(Integer.Parse(msg.Substring(36, 6))))
                 media_ora_min_ain1(ind) = staz.cfg.scaling2(rtu_cfg.scaling2(Integer.Parse(msg.Substring(42, 6))))

@@ -242,6 +242,14 @@ Public Class clsProgetto
         modemPinOn = False
         modemPin = ""
         serialeLocalePortn = ""
+        pop3addr = ""
+        pop3server = ""
+        pop3tcpPort = ""
+        pop3user = ""
+        pop3psw = ""
+        backupSMS = False
+        backupEMAIL = False
+        backupFTP = False
         stazioni.Clear()
         ReDim stazioniPath(-1)
     End Sub

@@ -179,6 +179,7 @@ Public Class ucDSdownload
                     avviaManualeLocale(lvStazioni.SelectedIndices(0), dlog.letturaSMS)
                 End If
             End If
+            dlog.Dispose()
         End If
 
     End Sub
@@ -198,8 +199,12 @@ Public Class ucDSdownload
         If prj.load(progettoSelezionato) Then
             sched = New clsSchedulerDS(prj)
             If sched.init Then
+                Exit Sub
             End If
         End If
+        ' The project did not load or the scheduler did not start, so nothing is scheduled.
+        stato = statoDSdwn.Fermo
+        setAvviato(False)
 
     End Sub
 
@@ -565,14 +570,17 @@ Public Class ucDSdownload
     Private Sub btnSMSnonGestiti_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSMSnonGestiti.Click
         Dim log As New frmSMSnonGestiti(progettoSelezionato)
         log.ShowDialog()
+        log.Dispose()
 
     End Sub
 
     ''' <summary>
     ''' This starts an SMS read without changing button state or starting Timer1. TimerSec_Tick's
-    ''' busy check keeps scheduled work out while it runs.
+    ''' busy check keeps scheduled work out while it runs, and the same check here leaves a
+    ''' running worker alone.
     ''' </summary>
     Private Sub btnAvviaManSMS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAvviaManSMS.Click
+        If thDS IsNot Nothing AndAlso Not thDS.isFermo Then Exit Sub
         Dim pr As New clsProgetto
         If pr.load(progettoSelezionato) Then
             avviaAutomaticoLetturaSMS()

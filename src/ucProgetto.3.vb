@@ -33,10 +33,10 @@ Partial Public Class ucProgetto
         For j = 0 To rtu.files.Length - 1
             If rtu.files(j).fileTipo = clsDSfile.TipoFile.File1_PC Then
                 ' Each Value assignment fires checkLimitiGPfile0, which pulls Start down to Stop
-                ' whenever Start exceeds Stop at that moment. So a Start larger than the Stop
-                ' still on screen is lowered before the new Stop arrives.
-                numStazionePCFile1RecStart.Value = rtu.files(j).recordStart
+                ' whenever Start exceeds Stop at that moment. So Stop is set first, and a Start
+                ' larger than the Stop still on screen is not lowered.
                 numStazionePCFile1RecStop.Value = rtu.files(j).recordStop
+                numStazionePCFile1RecStart.Value = rtu.files(j).recordStart
                 ' Equal start and stop mean an empty record range, so the file is shown as
                 ' inactive. For example, 0 and 0 leave the box unticked.
                 If numStazionePCFile1RecStart.Value <> numStazionePCFile1RecStop.Value Then
@@ -46,8 +46,8 @@ Partial Public Class ucProgetto
                 End If
                 abilitaDwnFile0(chkStazionePCFile1Attiva.Checked)
             ElseIf rtu.files(j).fileTipo = clsDSfile.TipoFile.File2_PC Then
-                numStazionePCFile2RecStart.Value = rtu.files(j).recordStart
                 numStazionePCFile2RecStop.Value = rtu.files(j).recordStop
+                numStazionePCFile2RecStart.Value = rtu.files(j).recordStart
                 If numStazionePCFile2RecStart.Value <> numStazionePCFile2RecStop.Value Then
                     chkStazionePCFile2Attiva.Checked = True
                 Else
@@ -315,13 +315,12 @@ Partial Public Class ucProgetto
         End If
 
         If ofd.ShowDialog = Windows.Forms.DialogResult.OK Then
-            txtDB.Text = ofd.FileName
-            changePrj = True
-
             Try
                 ' Overwrite is allowed, so picking an existing file replaces it with a copy of the
-                ' empty database.
+                ' empty database. The project takes the file only when the copy succeeded.
                 IO.File.Copy(dbVuoto, ofd.FileName, True)
+                txtDB.Text = ofd.FileName
+                changePrj = True
             Catch ex As Exception
             End Try
         Else

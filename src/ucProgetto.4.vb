@@ -39,6 +39,7 @@ Partial Public Class ucProgetto
         ' A station must be selected in lvStazioni; SelectedIndices(0) throws when nothing is
         ' selected.
         If (Not mNewStazione.load(prj.stazioniPath(lvStazioni.SelectedIndices(0)))) Then
+            Exit Sub
         End If
         copyFromStaz(mNewStazione)
         changePrj = True
@@ -65,7 +66,8 @@ Partial Public Class ucProgetto
             'salvare il file di progetto -----------------------------------------------
             If (frmMain.mostraMsg(My.Resources.CFG_salvareProgettoQ, frmVisualizzaMessaggio.ModoRichiesta)) Then
                 ' A changed working folder moves the database and every station file into the new
-                ' folder before the project is saved. Errors from each move are ignored.
+                ' folder before the project is saved. Errors from each move are ignored, and a file
+                ' that is not in the new folder afterwards keeps its path.
                 If (prj.workingdir <> txtWorkingDir.Text) Then
                     'verifica se file esistono
                     If (prj.namedb.Length > 0) Then 'copy file
@@ -75,7 +77,7 @@ Partial Public Class ucProgetto
                         Catch ex As Exception
 
                         End Try
-                        txtDB.Text = dbPath
+                        If IO.File.Exists(dbPath) Then txtDB.Text = dbPath
                     End If
                     'sposta file stazioni da workingdir vecchia a cartella nuova
                     For i = 0 To prj.stazioniPath.Length - 1
@@ -85,14 +87,20 @@ Partial Public Class ucProgetto
                         Catch ex As Exception
 
                         End Try
-                        ' The stored path is rewritten to the new folder right after the move
-                        ' attempt.
-                        prj.stazioniPath(i) = mComm
+                        ' The stored path is rewritten to the new folder when the file is there
+                        ' after the move attempt.
+                        If IO.File.Exists(mComm) Then prj.stazioniPath(i) = mComm
                     Next
                 End If
                 copyToPrj()
-                ' If the project was renamed, the file under the old name is deleted. The project
-                ' is then saved under prj.filename, which txtNomeProgetto_TextChanged builds.
+                ' The project is saved under prj.filename, which txtNomeProgetto_TextChanged
+                ' builds. If it was renamed, the file under the old name is deleted once the save
+                ' succeeded.
+                If (Not prj.save(prj.filename, cult)) Then
+                    frmMain.mostraMsg(My.Resources.CFG_erroreSalvareProgetto, frmVisualizzaMessaggio.ModoErrore)
+                    salvareProgettoStazione = False
+                    Exit Function
+                End If
                 If (progettoNomeEdit <> prj.filename) Then
                     'rimuovere file
                     Try
@@ -100,11 +108,6 @@ Partial Public Class ucProgetto
                     Catch ex As Exception
 
                     End Try
-                End If
-                If (Not prj.save(prj.filename, cult)) Then
-                    frmMain.mostraMsg(My.Resources.CFG_erroreSalvareProgetto, frmVisualizzaMessaggio.ModoErrore)
-                    salvareProgettoStazione = False
-                    Exit Function
                 End If
                 changePrj = False
             Else
@@ -115,7 +118,7 @@ Partial Public Class ucProgetto
         Else
             'salvataggio della stazione in ambiente progetto
             'controllo nome non duplicato
-            If (Not modificaStazione And prj.esisteStazione(txtStazioneNome.Text)) Then
+            If ((Not modificaStazione Or txtStazioneNome.Text <> stazioneNomeEdit) And prj.esisteStazione(txtStazioneNome.Text)) Then
                 frmMain.mostraMsg(My.Resources.CFG_nomeStazioneDuplicato, frmVisualizzaMessaggio.ModoErrore)
                 salvareProgettoStazione = False
                 Exit Function
@@ -133,7 +136,7 @@ Partial Public Class ucProgetto
                         Catch ex As Exception
 
                         End Try
-                        txtDB.Text = dbPath
+                        If IO.File.Exists(dbPath) Then txtDB.Text = dbPath
                     End If
                     'sposta file stazioni da workingdir vecchia a cartella nuova
                     For i = 0 To prj.stazioniPath.Length - 1
@@ -143,7 +146,7 @@ Partial Public Class ucProgetto
                         Catch ex As Exception
 
                         End Try
-                        prj.stazioniPath(i) = mComm
+                        If IO.File.Exists(mComm) Then prj.stazioniPath(i) = mComm
                     Next
                 End If
                 copyToPrj()
@@ -190,6 +193,11 @@ Partial Public Class ucProgetto
                 If Not (modificaStazione) Then
                     prj.addStazionePath(pathName)
                 End If
+                If (Not prj.save(prj.filename, cult)) Then
+                    frmMain.mostraMsg(My.Resources.CFG_erroreSalvareStazione, frmVisualizzaMessaggio.ModoErrore)
+                    salvareProgettoStazione = False
+                    Exit Function
+                End If
                 If (progettoNomeEdit <> prj.filename) Then
                     'rimuovere file
                     Try
@@ -197,11 +205,6 @@ Partial Public Class ucProgetto
                     Catch ex As Exception
 
                     End Try
-                End If
-                If (Not prj.save(prj.filename, cult)) Then
-                    frmMain.mostraMsg(My.Resources.CFG_erroreSalvareStazione, frmVisualizzaMessaggio.ModoErrore)
-                    salvareProgettoStazione = False
-                    Exit Function
                 End If
                 ' After saving, the project is reloaded from disk. A reload failure is reported
                 ' with the same message as a station save error.
@@ -285,6 +288,7 @@ Partial Public Class ucProgetto
         copyToPrj()
         Dim mNewStazione As clsRTUds = New clsRTUds()
         If (Not mNewStazione.load(prj.stazioniPath(lvStazioni.SelectedIndices(0)))) Then
+            Exit Sub
         End If
         copyFromStaz(mNewStazione)
         mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
@@ -294,6 +298,7 @@ Partial Public Class ucProgetto
         copyToPrj()
         Dim mNewStazione As clsRTUds = New clsRTUds()
         If (Not mNewStazione.load(prj.stazioniPath(lvStazioni.SelectedIndices(0)))) Then
+            Exit Sub
         End If
         copyFromStaz(mNewStazione)
         mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
@@ -303,6 +308,7 @@ Partial Public Class ucProgetto
         copyToPrj()
         Dim mNewStazione As clsRTUds = New clsRTUds()
         If (Not mNewStazione.load(prj.stazioniPath(lvStazioni.SelectedIndices(0)))) Then
+            Exit Sub
         End If
         copyFromStaz(mNewStazione)
         mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
@@ -312,6 +318,7 @@ Partial Public Class ucProgetto
         copyToPrj()
         Dim mNewStazione As clsRTUds = New clsRTUds()
         If (Not mNewStazione.load(prj.stazioniPath(lvStazioni.SelectedIndices(0)))) Then
+            Exit Sub
         End If
         copyFromStaz(mNewStazione)
         mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))

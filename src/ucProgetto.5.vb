@@ -121,10 +121,10 @@ Partial Public Class ucProgetto
     ' is sent.
     copyToPrj()
     Dim r As New clsRTUds
-    ' The load result is not checked, so copyFromStaz and setStazione run even when the file fails
-    ' to load.
+    ' A station file that fails to load stops here, before copyFromStaz and setStazione.
     If r.load(prj.stazioniPath(lvStazioni.SelectedIndices(0))) Then
     Else
+      Exit Sub
     End If
     copyFromStaz(r)
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
@@ -232,6 +232,7 @@ Partial Public Class ucProgetto
     Dim r As New clsRTUds
     If r.load(prj.stazioniPath(lvStazioni.SelectedIndices(0))) Then
     Else
+      Exit Sub
     End If
     copyFromStaz(r)
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
@@ -243,6 +244,7 @@ Partial Public Class ucProgetto
     Dim r As New clsRTUds
     If r.load(prj.stazioniPath(lvStazioni.SelectedIndices(0))) Then
     Else
+      Exit Sub
     End If
     copyFromStaz(r)
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
@@ -286,6 +288,7 @@ Partial Public Class ucProgetto
     Dim r As New clsRTUds
     If r.load(prj.stazioniPath(lvStazioni.SelectedIndices(0))) Then
     Else
+      Exit Sub
     End If
     copyFromStaz(r)
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
@@ -302,6 +305,7 @@ Partial Public Class ucProgetto
     Dim r As New clsRTUds
     If r.load(prj.stazioniPath(lvStazioni.SelectedIndices(0))) Then
     Else
+      Exit Sub
     End If
     copyFromStaz(r)
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))

@@ -102,7 +102,7 @@ Public Class ucReportTraccia
     End Function
 
     Public Function isDigitale() As Boolean
-        If getTracciaVariabile() > 31 Then
+        If getTracciaVariabile() > 29 Then
             Return True
         End If
         Return False

@@ -217,6 +217,32 @@ Public Class ConfiguratorTests
         Assert.Equal(7, registroRTU(1000))
     End Sub
 
+    <Fact>
+    Public Sub NextStationShowsItsOwnRecordRange()
+        Dim p = nuovoProgetto(2)
+        clsINI.INIWrite(p.stazioniPath(1), "CONFIGURAZIONE DOWNLOAD FILE 1 PC", "RECORD INIZIALE", "20")
+        clsINI.INIWrite(p.stazioniPath(1), "CONFIGURAZIONE DOWNLOAD FILE 1 PC", "RECORD FINALE", "30")
+        modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneGenerale)
+        Assert.Equal(9D, cfg.numStazionePCFile1RecStop.Value)
+        apriProgetto(p.filename)
+        scegliStazione(1)
+        cfg.btnStazioneEdit.PerformClick()
+        Assert.Equal(20D, cfg.numStazionePCFile1RecStart.Value)
+        Assert.Equal(30D, cfg.numStazionePCFile1RecStop.Value)
+    End Sub
+
+    <Fact>
+    Public Sub StationRenamedAsAnotherIsRefused()
+        Dim p = nuovoProgetto(2)
+        modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneGenerale)
+        cfg.txtStazioneNome.Text = "ST2"
+        cfg.btnSalva.PerformClick()
+        Assert.Contains(MICRO_RTU_PC_CONFIGURATOR.My.Resources.CFG_nomeStazioneDuplicato, visti)
+        Dim r As New clsRTUds
+        Assert.True(r.load(p.stazioniPath(1)))
+        Assert.Equal("2", CType(r.cfg.mCfg, clsRTUcfgPC).codRTU)
+    End Sub
+
     ''' <summary>A key pressed on a control, handed on as the message loop hands it.</summary>
     Private Shared Sub premi(ByVal c As Control, ByVal tasto As Keys)
         Dim wndProc = GetType(Control).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)

@@ -33,6 +33,16 @@ Public Class DataLayerTests
         Assert.True(q.ricercaCODRTU(2, ind))
         Assert.Equal(1, ind)
         Assert.False(New clsProgetto().load(p.filename & ".manca"))
+        ' Emptied for a new project, nothing of the mailbox or backups is left.
+        q.svuota()
+        Assert.Equal("", q.pop3addr)
+        Assert.False(q.backupFTP)
+        ' A station file without the second channel's A/D number reads channel 0 for it.
+        Dim f2 = p.stazioniPath(1)
+        File.WriteAllLines(f2, File.ReadAllLines(f2).Where(Function(r) Not r.StartsWith("NUMERO CANALE ANALOGICA 1")))
+        Dim ini As New clsINI_PC_RTU_CFG
+        ini.loadCultura(f2)
+        Assert.Equal(0, ini.load_Ingressi_Analogici_canale_ana1())
     End Sub
 
     <Fact>
@@ -58,7 +68,7 @@ Public Class DataLayerTests
         Dim staz = CType(p.stazioni(0), clsRTUds)
         Dim c = CType(staz.cfg.mCfg, clsRTUcfgPC)
         c.pinEn = True : c.pin = "4321" : c.csEn = True : c.cs = "3000000002" : c.telefono = "3331234567"
-        c.descrPosto1 = "Posto uno" : c.gprs_apn = "apn.example" : c.smtp_to = "a@example.org" : c.ftp_address = "ftp://u:p@h:21/d"
+        c.descrPosto1 = "Posto uno" : c.gprs_apn = "apn.example" : c.smtp_to = New String("a"c, 120) & "@example.org" : c.ftp_address = "ftp://u:p@h:21/d"
         c.freqAcc = 2 : c.durataAcc = 70000 : c.send_mode = 773
         Dim op = connesso(p)
         Try
@@ -140,12 +150,17 @@ Public Class DataLayerTests
         Dim ignoto = "000009" & giorno.Substring(6)
         Dim guasto = "000001" & "41" & "151226" & "1" & "1" & "12x456"
         File.WriteAllLines(Inbox, New String() {giorno, evento, ignoto, guasto})
+        ' The second channel of ST2 has a scaling of its own, which its daily mean takes.
+        Dim s2 = CType(p.stazioni(1), clsRTUds)
+        s2.cfg.sensore2_span = 100
+        Dim media2 = s2.cfg.scaling2(CType(s2.cfg.mCfg, clsRTUcfgPC).scaling2(1200))
         Dim ds As New clsDatastoreSMS(p)
         Assert.True(ds.getSMS())
         Assert.True(ds.newSMS())
         Assert.True(ds.insertDB())
         Assert.Equal(2, conta(p, "PC_GIORNI", "STAZIONE = 'ST2' AND FONTE = 'SMS'"))
         Assert.Equal(1, conta(p, "PC_GIORNI", "CANALE = 2 AND DATAORA = '2026-12-15 00:00:00'"))
+        Assert.Equal(1, conta(p, "PC_GIORNI", String.Format(Globalization.CultureInfo.InvariantCulture, "CANALE = 2 AND ABS(MEDIA - {0}) < 0.0001", media2)))
         Assert.Equal(1, conta(p, "PC_EVENTI", "STAZIONE = 'ST1' AND EVENTO = 5 AND CANALE_ONOFF = 1 AND STATO_RTU = 1"))
         Dim nonGestiti() As Controlli.clsSMS = Nothing
         Assert.True(ds.selectSMSnonGestito(nonGestiti))

@@ -82,6 +82,28 @@ Public Class DatastoreTests
     End Sub
 
     <Fact>
+    Public Sub ManualSmsReadLeavesARunningOneAlone()
+        Dim p = nuovoProgetto(1)
+        seleziona(p)
+        Dim campo = GetType(ucDSdownload).GetField("thDS", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+        ds.btnAvviaManSMS.PerformClick()
+        Dim th = CType(campo.GetValue(ds), clsDSth)
+        ds.btnAvviaManSMS.PerformClick()
+        Assert.Same(th, campo.GetValue(ds))
+        attendi(th)
+    End Sub
+
+    <Fact>
+    Public Sub AutomaticStartWithoutItsProjectStaysStopped()
+        Dim p = nuovoProgetto(1)
+        seleziona(p)
+        File.Delete(p.filename)
+        ds.btnAvviaAut.PerformClick()
+        Assert.True(ds.btnAvviaAut.Enabled)
+        Assert.False(ds.btnFerma.Enabled)
+    End Sub
+
+    <Fact>
     Public Sub SchedulerPicksAStationOnlyInItsWindowAndOnce()
         Dim p = nuovoProgetto(2)
         Dim ora = DateTime.Now

@@ -55,9 +55,11 @@ Public Class ReportTests
         Assert.True(b.getTracciaSelected())
         Assert.Equal(1, b.getTracciaStazione())
         Assert.Equal(30, b.getTracciaVariabile())
+        Assert.True(b.isDigitale())
         Assert.True(b.getInterpola())
         Assert.True(b.loadd(f, 0))
         Assert.False(b.getTracciaSelected())
         Assert.Equal(0, b.getTracciaVariabile())
+        Assert.False(b.isDigitale())
     End Sub
 End Class

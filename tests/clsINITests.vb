@@ -12,6 +12,8 @@ Public Class clsINITests
         Assert.Equal("due", clsINI.INI_LEGGI(f, "B", "K", "def"))
         Assert.Equal("def", clsINI.INI_LEGGI(f, "B", "Y", "def"))
         Assert.Equal("def", clsINI.INI_LEGGI(f, "C", "K", "def"))
+        ' A key missing from its section is not taken from a later one.
+        Assert.Equal("def", clsINI.INI_LEGGI(f, "A", "X", "def"))
         Assert.Equal("def", clsINI.INI_LEGGI(f & ".none", "A", "K", "def"))
     End Sub
 
