@@ -205,6 +205,7 @@ Public Class ucDSdownload
         ' The project did not load or the scheduler did not start, so nothing is scheduled.
         stato = statoDSdwn.Fermo
         setAvviato(False)
+        setStatoDs(True, My.Resources.CFG_erroreCaricaProgetto)
 
     End Sub
 

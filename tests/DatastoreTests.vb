@@ -101,6 +101,7 @@ Public Class DatastoreTests
         ds.btnAvviaAut.PerformClick()
         Assert.True(ds.btnAvviaAut.Enabled)
         Assert.False(ds.btnFerma.Enabled)
+        Assert.StartsWith(MICRO_RTU_PC_CONFIGURATOR.My.Resources.Errore, ds.txtDsStato.Text)
     End Sub
 
     <Fact>
