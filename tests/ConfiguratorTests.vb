@@ -43,10 +43,10 @@ Public Class ConfiguratorTests
         Application.DoEvents()
     End Sub
 
-    ''' <summary>The project opened, its first station edited, and Avanti pressed up to pagina.</summary>
-    Private Sub modificaStazione(ByVal filename As String, ByVal pagina As ucProgetto.StatiUI)
+    ''' <summary>The project opened, a station (the first unless told) edited, and Avanti pressed up to pagina.</summary>
+    Private Sub modificaStazione(ByVal filename As String, ByVal pagina As ucProgetto.StatiUI, Optional ByVal stazione As Integer = 0)
         apriProgetto(filename)
-        scegliStazione(0)
+        scegliStazione(stazione)
         cfg.btnStazioneEdit.PerformClick()
         While stato() <> pagina
             cfg.btnAvanti.PerformClick()
@@ -224,9 +224,7 @@ Public Class ConfiguratorTests
         clsINI.INIWrite(p.stazioniPath(1), "CONFIGURAZIONE DOWNLOAD FILE 1 PC", "RECORD FINALE", "30")
         modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneGenerale)
         Assert.Equal(9D, cfg.numStazionePCFile1RecStop.Value)
-        apriProgetto(p.filename)
-        scegliStazione(1)
-        cfg.btnStazioneEdit.PerformClick()
+        modificaStazione(p.filename, ucProgetto.StatiUI.PaginaStazioneGenerale, 1)
         Assert.Equal(20D, cfg.numStazionePCFile1RecStart.Value)
         Assert.Equal(30D, cfg.numStazionePCFile1RecStop.Value)
     End Sub
