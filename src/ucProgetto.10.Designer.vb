@@ -1,4 +1,0 @@
-Partial Class ucProgetto
-    Inherits System.Windows.Forms.UserControl
-
-End Class
