@@ -7,9 +7,8 @@
 Public Class clsINI_PC_RTU_CFG
 
     ''' <summary>
-    ''' Each member's ordinal equals its row in the keys table. The load_ and save_ methods pass
-    ''' literal row numbers rather than these members, so inserting or reordering a row means
-    ''' updating the table, this enum and every literal index together.
+    ''' Each member's ordinal equals its row in the keys table, so inserting or reordering a row
+    ''' means updating the table and this enum together.
     ''' </summary>
     Public Enum keyPos
         Generale_codRTU = 0
@@ -298,31 +297,27 @@ Public Class clsINI_PC_RTU_CFG
     End Function
 
     ''' <summary>
-    ''' Plain text settings are passed through unchanged in both directions. The literal index is
-    ''' the row in keys.
+    ''' Plain text settings are passed through unchanged in both directions.
     ''' </summary>
     Public Function load_Generale_codRTU() As String
-        Dim str As String = readKey(0)
-        Return str
+        Return readKey(keyPos.Generale_codRTU)
     End Function
     Public Sub save_Generale_codRTU(ByRef d As String)
-        writeKey(0, d)
+        writeKey(keyPos.Generale_codRTU, d)
     End Sub
 
     Public Function load_Generale_unitaCompetente() As String
-        Dim str As String = readKey(1)
-        Return str
+        Return readKey(keyPos.Generale_unitaCompetente)
     End Function
     Public Sub save_Generale_unitaCompetente(ByRef d As String)
-        writeKey(1, d)
+        writeKey(keyPos.Generale_unitaCompetente, d)
     End Sub
 
     Public Function load_Generale_localita() As String
-        Dim str As String = readKey(2)
-        Return str
+        Return readKey(keyPos.Generale_localita)
     End Function
     Public Sub save_Generale_localita(ByRef d As String)
-        writeKey(2, d)
+        writeKey(keyPos.Generale_localita, d)
     End Sub
 
     ''' <summary>
@@ -345,69 +340,59 @@ Public Class clsINI_PC_RTU_CFG
     ''' Returns -1 when the stored text matches no label; callers receive that value as is.
     ''' </summary>
     Public Function load_Generale_tipoBatteria() As Integer
-        Dim str As String = readKey(3)
-        Return decodeBatteria(str)
+        Return decodeBatteria(readKey(keyPos.Generale_batteria))
     End Function
     Public Sub save_Generale_tipoBatteria(ByRef d As Integer)
-        writeKey(3, encodeBatteria(d))
+        writeKey(keyPos.Generale_batteria, encodeBatteria(d))
     End Sub
 
     Public Function load_Modem_Telefono() As String
-        Dim str As String = readKey(4)
-        Return str
+        Return readKey(keyPos.Modem_Telefono)
     End Function
     Public Sub save_Modem_Telefono(ByRef d As String)
-        writeKey(4, d)
+        writeKey(keyPos.Modem_Telefono, d)
     End Sub
 
     Public Function load_Modem_Telefono_Prefisso() As String
-        Dim str As String = readKey(5)
-        Return str
+        Return readKey(keyPos.Modem_Telefono_Prefisso)
     End Function
     Public Sub save_Modem_Telefono_Prefisso(ByRef d As String)
-        writeKey(5, d)
+        writeKey(keyPos.Modem_Telefono_Prefisso, d)
     End Sub
 
     Public Function load_Modem_PIN() As String
-        Dim str As String = readKey(6)
-        Return str
+        Return readKey(keyPos.Modem_PIN)
     End Function
     Public Sub save_Modem_PIN(ByRef d As String)
-        writeKey(6, d)
+        writeKey(keyPos.Modem_PIN, d)
     End Sub
 
     Public Function load_Modem_PIN_Attivo() As Boolean
-        Dim str As String = readKey(7)
-        Return toBool(str)
+        Return toBool(readKey(keyPos.Modem_PIN_Attivo))
     End Function
     Public Sub save_Modem_PIN_Attivo(ByRef d As Boolean)
-        Dim str As String = toStrBool(d)
-        writeKey(7, str)
+        writeKey(keyPos.Modem_PIN_Attivo, toStrBool(d))
     End Sub
 
     Public Function load_Modem_CentroServizi() As String
-        Dim str As String = readKey(8)
-        Return str
+        Return readKey(keyPos.Modem_CentroServizi)
     End Function
     Public Sub save_Modem_CentroServizi(ByRef d As String)
-        writeKey(8, d)
+        writeKey(keyPos.Modem_CentroServizi, d)
     End Sub
 
     Public Function load_Modem_CentroServizi_Prefisso() As String
-        Dim str As String = readKey(9)
-        Return str
+        Return readKey(keyPos.Modem_CentroServizi_Prefisso)
     End Function
     Public Sub save_Modem_CentroServizi_Prefisso(ByRef d As String)
-        writeKey(9, d)
+        writeKey(keyPos.Modem_CentroServizi_Prefisso, d)
     End Sub
 
     Public Function load_Modem_CentroServizi_Attivo() As Boolean
-        Dim str As String = readKey(10)
-        Return toBool(str)
+        Return toBool(readKey(keyPos.Modem_CentroServizi_Attivo))
     End Function
     Public Sub save_Modem_CentroServizi_Attivo(ByRef d As Boolean)
-        Dim str As String = toStrBool(d)
-        writeKey(10, str)
+        writeKey(keyPos.Modem_CentroServizi_Attivo, toStrBool(d))
     End Sub
 
     ''' <summary>
@@ -416,7 +401,7 @@ Public Class clsINI_PC_RTU_CFG
     ''' matters; the date is a fixed placeholder.
     ''' </summary>
     Public Function load_Modem_OraAccensione() As DateTime
-        Dim str As String = readKey(11)
+        Dim str As String = readKey(keyPos.Modem_OraAccensione)
         Dim d As DateTime = New DateTime(2000, 1, 1, CInt(str.Substring(0, 2)), CInt(str.Substring(3, 2)), 0)
         Return d
     End Function
@@ -424,7 +409,7 @@ Public Class clsINI_PC_RTU_CFG
     ''' Written as 24-hour "HH:mm" so that load_Modem_OraAccensione can read it back by position.
     ''' </summary>
     Public Sub save_Modem_OraAccensione(ByRef d As DateTime)
-        writeKey(11, d.ToString("HH:mm"))
+        writeKey(keyPos.Modem_OraAccensione, d.ToString("HH:mm"))
     End Sub
 
     ''' <summary>
@@ -432,67 +417,59 @@ Public Class clsINI_PC_RTU_CFG
     ''' empty value in the file throws.
     ''' </summary>
     Public Function load_Modem_DurataAccensione() As Integer
-        Dim str As String = readKey(12)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Modem_DurataAccensione))
     End Function
     Public Sub save_Modem_DurataAccensione(ByRef d As Integer)
-        writeKey(12, String.Format("{0}", d))
+        writeKey(keyPos.Modem_DurataAccensione, String.Format("{0}", d))
     End Sub
 
     Public Function load_Modem_FrequenzaAccensione() As Integer
-        Dim str As String = readKey(13)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Modem_FrequenzaAccensione))
     End Function
     Public Sub save_Modem_FrequenzaAccensione(ByRef d As Integer)
-        writeKey(13, String.Format("{0}", d))
+        writeKey(keyPos.Modem_FrequenzaAccensione, String.Format("{0}", d))
     End Sub
 
     Public Function load_Modem_FrequenzaInvio() As Integer
-        Dim str As String = readKey(14)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Modem_FrequenzaInvio))
     End Function
     Public Sub save_Modem_FrequenzaInvio(ByRef d As Integer)
-        writeKey(14, String.Format("{0}", d))
+        writeKey(keyPos.Modem_FrequenzaInvio, String.Format("{0}", d))
     End Sub
 
     Public Function load_Ingressi_Analogici_descr_posto1() As String
-        Dim str As String = readKey(15)
-        Return str
+        Return readKey(keyPos.Ingressi_Analogici_Descr_Posto1)
     End Function
     Public Sub save_Ingressi_Analogici_descr_posto1(ByRef d As String)
-        writeKey(15, d)
+        writeKey(keyPos.Ingressi_Analogici_Descr_Posto1, d)
     End Sub
 
     Public Function load_Ingressi_Analogici_num_misure_posto1() As Integer
-        Dim str As String = readKey(16)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_Num_Misure_Posto1))
     End Function
     Public Sub save_Ingressi_Analogici_num_misure_posto1(ByRef d As Integer)
-        writeKey(16, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_Num_Misure_Posto1, String.Format("{0}", d))
     End Sub
 
     Public Function load_Ingressi_Analogici_descr_posto2() As String
-        Dim str As String = readKey(17)
-        Return str
+        Return readKey(keyPos.Ingressi_Analogici_Descr_Posto2)
     End Function
     Public Sub save_Ingressi_Analogici_descr_posto2(ByRef d As String)
-        writeKey(17, d)
+        writeKey(keyPos.Ingressi_Analogici_Descr_Posto2, d)
     End Sub
 
     Public Function load_Ingressi_Analogici_num_misure_posto2() As Integer
-        Dim str As String = readKey(18)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_Num_Misure_Posto2))
     End Function
     Public Sub save_Ingressi_Analogici_num_misure_posto2(ByRef d As Integer)
-        writeKey(18, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_Num_Misure_Posto2, String.Format("{0}", d))
     End Sub
 
     Public Function load_Ingressi_Digitali_descr_canaleONOFF() As String
-        Dim str As String = readKey(19)
-        Return str
+        Return readKey(keyPos.Ingressi_Digitali_Descr_canaleONOFF)
     End Function
     Public Sub save_Ingressi_Digitali_descr_canaleONOFF(ByRef d As String)
-        writeKey(19, d)
+        writeKey(keyPos.Ingressi_Digitali_Descr_canaleONOFF, d)
     End Sub
 
     ''' <summary>
@@ -513,11 +490,10 @@ Public Class clsINI_PC_RTU_CFG
         Return -1
     End Function
     Public Function load_Ingressi_Digitali_allarme_canaleONOFF() As Integer
-        Dim str As String = readKey(20)
-        Return decodeAllarmeONOFF(str)
+        Return decodeAllarmeONOFF(readKey(keyPos.Ingressi_Digitali_Allarme_canaleONOFF))
     End Function
     Public Sub save_Ingressi_Digitali_allarme_canaleONOFF(ByRef d As Integer)
-        writeKey(20, encodeAllarmeONOFF(d))
+        writeKey(keyPos.Ingressi_Digitali_Allarme_canaleONOFF, encodeAllarmeONOFF(d))
     End Sub
 
     ''' <summary>
@@ -535,27 +511,24 @@ Public Class clsINI_PC_RTU_CFG
         Return -1
     End Function
     Public Function load_Ingressi_Digitali_tipoContatto_canaleONOFF() As Integer
-        Dim str As String = readKey(21)
-        Return decodeTipoContattoONOFF(str)
+        Return decodeTipoContattoONOFF(readKey(keyPos.Ingressi_Digitali_TipoContatto_canaleONOFF))
     End Function
     Public Sub save_Ingressi_Digitali_tipoContatto_canaleONOFF(ByRef d As Integer)
-        writeKey(21, encodeTipoContattoONOFF(d))
+        writeKey(keyPos.Ingressi_Digitali_TipoContatto_canaleONOFF, encodeTipoContattoONOFF(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_descr_ana0() As String
-        Dim str As String = readKey(22)
-        Return str
+        Return readKey(keyPos.Ingressi_Analogici_Descr_ANA0)
     End Function
     Public Sub save_Ingressi_Analogici_descr_ana0(ByRef d As String)
-        writeKey(22, d)
+        writeKey(keyPos.Ingressi_Analogici_Descr_ANA0, d)
     End Sub
 
     Public Function load_Ingressi_Analogici_canale_ana0() As Integer
-        Dim str As String = readKey(23)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_CanaleAD_ANA0))
     End Function
     Public Sub save_Ingressi_Analogici_canale_ana0(ByRef d As Integer)
-        writeKey(23, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_CanaleAD_ANA0, String.Format("{0}", d))
     End Sub
 
     ''' <summary>
@@ -577,292 +550,250 @@ Public Class clsINI_PC_RTU_CFG
     End Function
 
     Public Function load_Ingressi_Analogici_Scala_ANA0() As Integer
-        Dim str As String = readKey(24)
-        Return decodeScalaANA(str)
+        Return decodeScalaANA(readKey(keyPos.Ingressi_Analogici_Scala_ANA0))
     End Function
     Public Sub save_Ingressi_Analogici_Scala_ANA0(ByRef d As Integer)
-        writeKey(24, encodeScalaANA(d))
+        writeKey(keyPos.Ingressi_Analogici_Scala_ANA0, encodeScalaANA(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_FattoreConv_ANA0() As Double
-        Dim str As String = readKey(25)
-        Return toDouble(str)
+        Return toDouble(readKey(keyPos.Ingressi_Analogici_FattoreConv_ANA0))
     End Function
     Public Sub save_Ingressi_Analogici_FattoreConv_ANA0(ByRef d As Double)
-        writeKey(25, toDoubleStr(d))
+        writeKey(keyPos.Ingressi_Analogici_FattoreConv_ANA0, toDoubleStr(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_SogliaMIN_ANA0() As Double
-        Dim str As String = readKey(26)
-        Return toDouble(str)
+        Return toDouble(readKey(keyPos.Ingressi_Analogici_SogliaMIN_ANA0))
     End Function
     Public Sub save_Ingressi_Analogici_SogliaMIN_ANA0(ByRef d As Double)
-        writeKey(26, toDoubleStr(d))
+        writeKey(keyPos.Ingressi_Analogici_SogliaMIN_ANA0, toDoubleStr(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_SogliaMAX_ANA0() As Double
-        Dim str As String = readKey(27)
-        Return toDouble(str)
+        Return toDouble(readKey(keyPos.Ingressi_Analogici_SogliaMAX_ANA0))
     End Function
     Public Sub save_Ingressi_Analogici_SogliaMAX_ANA0(ByRef d As Double)
-        writeKey(27, toDoubleStr(d))
+        writeKey(keyPos.Ingressi_Analogici_SogliaMAX_ANA0, toDoubleStr(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA0() As Integer
-        Dim str As String = readKey(28)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA0))
     End Function
     Public Sub save_Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA0(ByRef d As Integer)
-        writeKey(28, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA0, String.Format("{0}", d))
     End Sub
 
     Public Function load_Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA0() As Integer
-        Dim str As String = readKey(29)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA0))
     End Function
     Public Sub save_Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA0(ByRef d As Integer)
-        writeKey(29, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA0, String.Format("{0}", d))
     End Sub
 
     Public Function load_Ingressi_Analogici_descr_ana1() As String
-        Dim str As String = readKey(30)
-        Return str
+        Return readKey(keyPos.Ingressi_Analogici_Descr_ANA1)
     End Function
     Public Sub save_Ingressi_Analogici_descr_ana1(ByRef d As String)
-        writeKey(30, d)
+        writeKey(keyPos.Ingressi_Analogici_Descr_ANA1, d)
     End Sub
 
     Public Function load_Ingressi_Analogici_canale_ana1() As Integer
-        Dim str As String = readKey(31)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_CanaleAD_ANA1))
     End Function
     Public Sub save_Ingressi_Analogici_canale_ana1(ByRef d As Integer)
-        writeKey(31, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_CanaleAD_ANA1, String.Format("{0}", d))
     End Sub
 
     Public Function load_Ingressi_Analogici_Scala_ANA1() As Integer
-        Dim str As String = readKey(32)
-        Return decodeScalaANA(str)
+        Return decodeScalaANA(readKey(keyPos.Ingressi_Analogici_Scala_ANA1))
     End Function
     Public Sub save_Ingressi_Analogici_Scala_ANA1(ByRef d As Integer)
-        writeKey(32, encodeScalaANA(d))
+        writeKey(keyPos.Ingressi_Analogici_Scala_ANA1, encodeScalaANA(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_FattoreConv_ANA1() As Double
-        Dim str As String = readKey(33)
-        Return toDouble(str)
+        Return toDouble(readKey(keyPos.Ingressi_Analogici_FattoreConv_ANA1))
     End Function
     Public Sub save_Ingressi_Analogici_FattoreConv_ANA1(ByRef d As Double)
-        writeKey(33, toDoubleStr(d))
+        writeKey(keyPos.Ingressi_Analogici_FattoreConv_ANA1, toDoubleStr(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_SogliaMIN_ANA1() As Double
-        Dim str As String = readKey(34)
-        Return toDouble(str)
+        Return toDouble(readKey(keyPos.Ingressi_Analogici_SogliaMIN_ANA1))
     End Function
     Public Sub save_Ingressi_Analogici_SogliaMIN_ANA1(ByRef d As Double)
-        writeKey(34, toDoubleStr(d))
+        writeKey(keyPos.Ingressi_Analogici_SogliaMIN_ANA1, toDoubleStr(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_SogliaMAX_ANA1() As Double
-        Dim str As String = readKey(35)
-        Return toDouble(str)
+        Return toDouble(readKey(keyPos.Ingressi_Analogici_SogliaMAX_ANA1))
     End Function
     Public Sub save_Ingressi_Analogici_SogliaMAX_ANA1(ByRef d As Double)
-        writeKey(35, toDoubleStr(d))
+        writeKey(keyPos.Ingressi_Analogici_SogliaMAX_ANA1, toDoubleStr(d))
     End Sub
 
     Public Function load_Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA1() As Integer
-        Dim str As String = readKey(36)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA1))
     End Function
     Public Sub save_Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA1(ByRef d As Integer)
-        writeKey(36, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMIN_Allarme_ANA1, String.Format("{0}", d))
     End Sub
 
     Public Function load_Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA1() As Integer
-        Dim str As String = readKey(37)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA1))
     End Function
     Public Sub save_Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA1(ByRef d As Integer)
-        writeKey(37, String.Format("{0}", d))
+        writeKey(keyPos.Ingressi_Analogici_Tempo_FuoriSogliaMAX_Allarme_ANA1, String.Format("{0}", d))
     End Sub
 
     'GPRS *********************************************
     Public Function load_GPRS_apn() As String
-        Dim str As String = readKey(38)
-        Return str
+        Return readKey(keyPos.GPRS_apn)
     End Function
     Public Sub save_GPRS_apn(ByRef d As String)
-        writeKey(38, d)
+        writeKey(keyPos.GPRS_apn, d)
     End Sub
 
     Public Function load_GPRS_user() As String
-        Dim str As String = readKey(39)
-        Return str
+        Return readKey(keyPos.GPRS_user)
     End Function
     Public Sub save_GPRS_user(ByRef d As String)
-        writeKey(39, d)
+        writeKey(keyPos.GPRS_user, d)
     End Sub
 
     Public Function load_GPRS_psw() As String
-        Dim str As String = readKey(40)
-        Return str
+        Return readKey(keyPos.GPRS_psw)
     End Function
     Public Sub save_GPRS_psw(ByRef d As String)
-        writeKey(40, d)
+        writeKey(keyPos.GPRS_psw, d)
     End Sub
 
     Public Function load_GPRS_dns1() As String
-        Dim str As String = readKey(41)
-        Return str
+        Return readKey(keyPos.GPRS_dns1)
     End Function
     Public Sub save_GPRS_dns1(ByRef d As String)
-        writeKey(41, d)
+        writeKey(keyPos.GPRS_dns1, d)
     End Sub
 
     Public Function load_GPRS_dns2() As String
-        Dim str As String = readKey(42)
-        Return str
+        Return readKey(keyPos.GPRS_dns2)
     End Function
     Public Sub save_GPRS_dns2(ByRef d As String)
-        writeKey(42, d)
+        writeKey(keyPos.GPRS_dns2, d)
     End Sub
 
     'SMTP ********************************************
     Public Function load_SMTP_server() As String
-        Dim str As String = readKey(43)
-        Return str
+        Return readKey(keyPos.SMTP_server)
     End Function
     Public Sub save_SMTP_server(ByRef d As String)
-        writeKey(43, d)
+        writeKey(keyPos.SMTP_server, d)
     End Sub
 
-    ''' <summary>
-    ''' The SMTP accessors are not in row order. Each one's literal index must still match its row
-    ''' in keys: user 44, psw 45, sender 46, to 47, cc 48.
-    ''' </summary>
     Public Function load_SMTP_sender() As String
-        Dim str As String = readKey(46)
-        Return str
+        Return readKey(keyPos.SMTP_sender)
     End Function
     Public Sub save_SMTP_sender(ByRef d As String)
-        writeKey(46, d)
+        writeKey(keyPos.SMTP_sender, d)
     End Sub
 
     Public Function load_SMTP_to() As String
-        Dim str As String = readKey(47)
-        Return str
+        Return readKey(keyPos.SMTP_to)
     End Function
     Public Sub save_SMTP_to(ByRef d As String)
-        writeKey(47, d)
+        writeKey(keyPos.SMTP_to, d)
     End Sub
 
     Public Function load_SMTP_cc() As String
-        Dim str As String = readKey(48)
-        Return str
+        Return readKey(keyPos.SMTP_cc)
     End Function
     Public Sub save_SMTP_cc(ByRef d As String)
-        writeKey(48, d)
+        writeKey(keyPos.SMTP_cc, d)
     End Sub
 
     Public Function load_SMTP_user() As String
-        Dim str As String = readKey(44)
-        Return str
+        Return readKey(keyPos.SMTP_user)
     End Function
     Public Sub save_SMTP_user(ByRef d As String)
-        writeKey(44, d)
+        writeKey(keyPos.SMTP_user, d)
     End Sub
 
     Public Function load_SMTP_psw() As String
-        Dim str As String = readKey(45)
-        Return str
+        Return readKey(keyPos.SMTP_psw)
     End Function
     Public Sub save_SMTP_psw(ByRef d As String)
-        writeKey(45, d)
+        writeKey(keyPos.SMTP_psw, d)
     End Sub
 
     ''' <summary>
     ''' The port is kept as text and never parsed here.
     ''' </summary>
     Public Function load_SMTP_tcpPort() As String
-        Dim str As String = readKey(49)
-        Return str
+        Return readKey(keyPos.SMTP_tcpPort)
     End Function
     Public Sub save_SMTP_tcpPort(ByRef d As String)
-        writeKey(49, d)
+        writeKey(keyPos.SMTP_tcpPort, d)
     End Sub
 
     Public Function load_FTP_address() As String
-        Dim str As String = readKey(50)
-        Return str
+        Return readKey(keyPos.FTP_address)
     End Function
     Public Sub save_FTP_address(ByRef d As String)
-        writeKey(50, d)
+        writeKey(keyPos.FTP_address, d)
     End Sub
     ''' <summary>
-    ''' Row 56 is the last-but-one row of keys (Send_Mode). It is stored as an integer.
+    ''' The sending mode is stored as an integer.
     ''' </summary>
     Public Function load_Send_Mode() As Integer
-        Dim str As String = readKey(56)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.Send_Mode))
     End Function
     Public Sub save_Send_Mode(ByRef d As Integer)
-        writeKey(56, String.Format("{0}", d))
+        writeKey(keyPos.Send_Mode, String.Format("{0}", d))
     End Sub
 
     ' POP3
     Public Function load_POP3_address() As String
-        Dim str As String = readKey(51)
-        Return str
+        Return readKey(keyPos.POP3_address)
     End Function
     Public Sub save_POP3_address(ByRef d As String)
-        writeKey(51, d)
+        writeKey(keyPos.POP3_address, d)
     End Sub
 
     Public Function load_POP3_user() As String
-        Dim str As String = readKey(52)
-        Return str
+        Return readKey(keyPos.POP3_user)
     End Function
     Public Sub save_POP3_user(ByRef d As String)
-        writeKey(52, d)
+        writeKey(keyPos.POP3_user, d)
     End Sub
 
     Public Function load_POP3_psw() As String
-        Dim str As String = readKey(53)
-        Return str
+        Return readKey(keyPos.POP3_psw)
     End Function
     Public Sub save_POP3_psw(ByRef d As String)
-        writeKey(53, d)
+        writeKey(keyPos.POP3_psw, d)
     End Sub
 
     ''' <summary>
     ''' The port is kept as text, like the SMTP port.
     ''' </summary>
     Public Function load_POP3_tcpPort() As String
-        Dim str As String = readKey(54)
-        Return str
+        Return readKey(keyPos.POP3_tcpPort)
     End Function
     Public Sub save_POP3_tcpPort(ByRef d As String)
-        writeKey(54, d)
+        writeKey(keyPos.POP3_tcpPort, d)
     End Sub
 
     Public Function load_POP3_del() As Boolean
-        Dim str As String = readKey(55)
-        Return toBool(str)
+        Return toBool(readKey(keyPos.POP3_del))
     End Function
     Public Sub save_POP3_del(ByRef d As Boolean)
-        Dim str As String = toStrBool(d)
-        writeKey(55, str)
+        writeKey(keyPos.POP3_del, toStrBool(d))
     End Sub
-    ''' <summary>
-    ''' Row 57 is the last row of keys (File_Send_Delay).
-    ''' </summary>
     Public Function load_Send_File_Delay() As Integer
-        Dim str As String = readKey(57)
-        Return CInt(str)
+        Return CInt(readKey(keyPos.File_Send_Delay))
     End Function
     Public Sub save_Send_File_Delay(ByRef d As Integer)
-        writeKey(57, String.Format("{0}", d))
+        writeKey(keyPos.File_Send_Delay, String.Format("{0}", d))
     End Sub
 End Class
