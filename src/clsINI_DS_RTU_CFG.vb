@@ -160,9 +160,7 @@ Public Class clsINI_DS_RTU_CFG
     End Function
 
     Public Function load_Stazione_Tipo() As Integer
-        Dim s As String
-        s = readKey(keyPos.Stazione_Tipo)
-        Return decodeTipo(s)
+        Return decodeTipo(readKey(keyPos.Stazione_Tipo))
     End Function
     Public Sub save_Stazione_Tipo(ByRef d As Integer)
         writeKey(keyPos.Stazione_Tipo, encodeTipo(d))
@@ -183,14 +181,10 @@ Public Class clsINI_DS_RTU_CFG
     End Sub
 
     Public Function load_Stazione_Abilitato_Download() As Boolean
-        Dim s As String
-        s = readKey(keyPos.Stazione_Abilitato_Download)
-        Return toBool(s)
+        Return toBool(readKey(keyPos.Stazione_Abilitato_Download))
     End Function
     Public Sub save_Stazione_Abilitato_Download(ByRef d As Boolean)
-        Dim s As String
-        s = toStrBool(d)
-        writeKey(keyPos.Stazione_Abilitato_Download, s)
+        writeKey(keyPos.Stazione_Abilitato_Download, toStrBool(d))
     End Sub
 
     Public Function load_Stazione_Telefono() As String
@@ -208,14 +202,10 @@ Public Class clsINI_DS_RTU_CFG
     End Sub
 
     Public Function load_Stazione_Sync() As Boolean
-        Dim s As String
-        s = readKey(keyPos.Stazione_Sync)
-        Return toBool(s)
+        Return toBool(readKey(keyPos.Stazione_Sync))
     End Function
     Public Sub save_Stazione_Sync(ByRef d As Boolean)
-        Dim s As String
-        s = toStrBool(d)
-        writeKey(keyPos.Stazione_Sync, s)
+        writeKey(keyPos.Stazione_Sync, toStrBool(d))
     End Sub
 
     ''' <summary>

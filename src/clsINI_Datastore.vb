@@ -147,9 +147,7 @@ Public Class clsINI_Datastore
 
 
     Public Function getOperatori() As String()
-        Dim s() As String
-        s = clsINI.INI_LEGGI(filen, secs(culturaId))
-        Return s
+        Return clsINI.INI_LEGGI(filen, secs(culturaId))
     End Function
 
     ''' <summary>
@@ -183,21 +181,15 @@ Public Class clsINI_Datastore
     End Function
 
     Function load_Avviato() As Boolean
-        Dim s As String
-        s = readKey(keyPos.Avviato)
-        Return toBool(s)
+        Return toBool(readKey(keyPos.Avviato))
     End Function
     Sub save_Avviato(ByRef d As Boolean)
-        Dim s As String
-        s = toStrBool(d)
-        writeKey(keyPos.Avviato, s)
+        writeKey(keyPos.Avviato, toStrBool(d))
     End Sub
 
 
     Function load_progetto_selezionato() As String
-        Dim s As String
-        s = readKey(keyPos.Progetto_selezionato)
-        Return s
+        Return readKey(keyPos.Progetto_selezionato)
     End Function
     Sub save_progetto_selezionato(ByRef d As String)
         writeKey(keyPos.Progetto_selezionato, d)
@@ -207,27 +199,21 @@ Public Class clsINI_Datastore
     ''' GENERAL/LANGUAGE is a separate key from the LANG/LANGUAGE key that loadCultura uses.
     ''' </summary>
     Function load_language() As String
-        Dim s As String
-        s = clsINI.INI_LEGGI(filen, sezGenerale, keyLang, "")
-        Return s
+        Return clsINI.INI_LEGGI(filen, sezGenerale, keyLang, "")
     End Function
     Sub save_language(ByRef d As String)
         clsINI.INI_SCRIVI(filen, sezGenerale, keyLang, d)
     End Sub
 
     Function load_update() As String
-        Dim s As String
-        s = clsINI.INI_LEGGI(filen, sezGenerale, keyUpdate, "")
-        Return s
+        Return clsINI.INI_LEGGI(filen, sezGenerale, keyUpdate, "")
     End Function
     Sub save_update(ByRef d As String)
         clsINI.INI_SCRIVI(filen, sezGenerale, keyUpdate, d)
     End Sub
 
     Function load_update_name() As String
-        Dim s As String
-        s = clsINI.INI_LEGGI(filen, sezGenerale, keyUpdateName, "")
-        Return s
+        Return clsINI.INI_LEGGI(filen, sezGenerale, keyUpdateName, "")
     End Function
     Sub save_update_name(ByRef d As String)
         clsINI.INI_SCRIVI(filen, sezGenerale, keyUpdateName, d)
@@ -250,9 +236,7 @@ Public Class clsINI_Datastore
         smtp = ss(3)
     End Sub
     Public Function getOperatoriGPRS() As String()
-        Dim s() As String
-        s = clsINI.INI_LEGGI(filen, secsGPRS(culturaId))
-        Return s
+        Return clsINI.INI_LEGGI(filen, secsGPRS(culturaId))
     End Function
     ''' <summary>
     ''' Returns only the APN field. A missing name gives an empty string.

@@ -402,8 +402,7 @@ Public Class clsINI_PC_RTU_CFG
     ''' </summary>
     Public Function load_Modem_OraAccensione() As DateTime
         Dim str As String = readKey(keyPos.Modem_OraAccensione)
-        Dim d As DateTime = New DateTime(2000, 1, 1, CInt(str.Substring(0, 2)), CInt(str.Substring(3, 2)), 0)
-        Return d
+        Return New DateTime(2000, 1, 1, CInt(str.Substring(0, 2)), CInt(str.Substring(3, 2)), 0)
     End Function
     ''' <summary>
     ''' Written as 24-hour "HH:mm" so that load_Modem_OraAccensione can read it back by position.
