@@ -122,15 +122,15 @@ Public Class clsDatastoreSMS
         Dim dati As New clsPCsms(stazione)
         If dati.decode(sms.message) Then
 
-            If dati.tipo = 41 Then
+            If dati.tipo = clsPCsms.TipoSMS.DAY1 Then
                 Return insertDB_PC_DAY1(dati, ind)
-            ElseIf dati.tipo = 42 Then
+            ElseIf dati.tipo = clsPCsms.TipoSMS.DAY2 Then
                 Return insertDB_PC_DAY2(dati, ind)
-            ElseIf dati.tipo = 43 Then
+            ElseIf dati.tipo = clsPCsms.TipoSMS.DAY3 Then
                 Return insertDB_PC_DAY3(dati, ind)
-            ElseIf dati.tipo = 44 Then
+            ElseIf dati.tipo = clsPCsms.TipoSMS.DAY4 Then
                 Return insertDB_PC_DAY4(dati, ind)
-            ElseIf dati.tipo = 80 Then
+            ElseIf dati.tipo = clsPCsms.TipoSMS.EV_RIPRISTINO_FUNZIONAMENTO Then
                 Return insertDB_PC_EV(dati, ind)
             Else
                 ' An unrecognised report type still returns True, so the message is treated as

@@ -36,9 +36,6 @@ Public Class clsPCsms
     Public statoRTU As Boolean
     Public timestamp As DateTime
 
-    ''' <summary>
-    ''' decodeDatiGiorno compares tipo with the literals 41 and 42, which match DAY1 and DAY2.
-    ''' </summary>
     Enum TipoSMS
         DAY1 = 41
         DAY2 = 42
@@ -112,7 +109,7 @@ Public Class clsPCsms
             Dim rtu_cfg As clsRTUcfgPC = staz.cfg.mCfg
             rtu_cfg.tipo = staz.tipo
 
-            If tipo = 41 Then   '36=100 giorno
+            If tipo = TipoSMS.DAY1 Then   '36=100 giorno
                 If g = 1 Then   '1 giorno
                     If a = 1 Then   'analogico1 giorno1
                         decodeDatoGiorno(0, 0, msg.Substring(16))
@@ -129,7 +126,7 @@ Public Class clsPCsms
                     decodeDatoGiorno(0, 0, msg.Substring(16))
                     decodeDatoGiorno(0, 1, msg.Substring(88))
                 End If
-            ElseIf tipo = 42 Then   '37=100 giorno 2
+            ElseIf tipo = TipoSMS.DAY2 Then   '37=100 giorno 2
                 If g = 3 Then   '3 giorno
                     If a = 1 Then   'analogico1
                         decodeDatoGiorno(0, 0, msg.Substring(16))

@@ -253,7 +253,7 @@ Public Class clsRTUcfgPC
 
         ' For a non-zero type with a non-zero A/D channel, the divisor is 1000 whatever scala_ANA0
         ' holds.
-        If ((tipo <> 0) And (numCanaleAD_ANA0 <> 0)) Then
+        If ((tipo <> clsRTUds.TipoStazione.ProtezioneCatodica) And (numCanaleAD_ANA0 <> 0)) Then
             Return (reg / 1000.0)
         ElseIf (scala_ANA0 = 0) Then
             Return (reg / 100.0)
@@ -277,7 +277,7 @@ Public Class clsRTUcfgPC
             reg = reg - 65536
         End If
 
-        If ((tipo <> 0) And (numCanaleAD_ANA1 <> 0)) Then
+        If ((tipo <> clsRTUds.TipoStazione.ProtezioneCatodica) And (numCanaleAD_ANA1 <> 0)) Then
             Return (reg / 1000.0)
         ElseIf (scala_ANA1 = 0) Then
             Return (reg / 100.0)
@@ -295,7 +295,7 @@ Public Class clsRTUcfgPC
     ''' </summary>
     Public Function antiScaling1(ByVal v As Double) As Integer
         Dim ret As Integer
-        If ((tipo <> 0) And (numCanaleAD_ANA0 <> 0)) Then
+        If ((tipo <> clsRTUds.TipoStazione.ProtezioneCatodica) And (numCanaleAD_ANA0 <> 0)) Then
             ret = CType((v * 1000.0), Integer)
         ElseIf (scala_ANA0 = 0) Then
             ret = CType((v * 100.0), Integer)
@@ -321,7 +321,7 @@ Public Class clsRTUcfgPC
     ''' </summary>
     Public Function antiScaling2(ByVal v As Double) As Integer
         Dim ret As Integer
-        If ((tipo <> 0) And (numCanaleAD_ANA1 <> 0)) Then
+        If ((tipo <> clsRTUds.TipoStazione.ProtezioneCatodica) And (numCanaleAD_ANA1 <> 0)) Then
             ret = CType((v * 1000.0), Integer)
         ElseIf (scala_ANA1 = 0) Then
             ret = CType((v * 100.0), Integer)

@@ -110,9 +110,9 @@ Public Class clsURTU
                 x -= 65536
             End If
 
-            ' With a nonzero tipo and a nonzero channel number the scale is fixed at 5000 and
-            ' scala_ANA0 is ignored.
-            If Not (tCfg.tipo = 0) And Not (tCfg.numCanaleAD_ANA0 = 0) Then
+            ' With a tipo other than ProtezioneCatodica and a nonzero channel number the scale is
+            ' fixed at 5000 and scala_ANA0 is ignored.
+            If Not (tCfg.tipo = clsRTUds.TipoStazione.ProtezioneCatodica) And Not (tCfg.numCanaleAD_ANA0 = 0) Then
                 scala = 5000
             Else
                 If (tCfg.scala_ANA0 = 0) Then
@@ -147,7 +147,7 @@ Public Class clsURTU
                 x -= 65536
             End If
 
-            If Not (tCfg.tipo = 0) And Not (tCfg.numCanaleAD_ANA0 = 0) Then
+            If Not (tCfg.tipo = clsRTUds.TipoStazione.ProtezioneCatodica) And Not (tCfg.numCanaleAD_ANA0 = 0) Then
                 scala = 5000
             Else
                 If (tCfg.scala_ANA0 = 0) Then
@@ -181,7 +181,7 @@ Public Class clsURTU
                 x -= 65536
             End If
 
-            If Not (tCfg.tipo = 0) And Not (tCfg.numCanaleAD_ANA1 = 0) Then
+            If Not (tCfg.tipo = clsRTUds.TipoStazione.ProtezioneCatodica) And Not (tCfg.numCanaleAD_ANA1 = 0) Then
                 scala = 5000
             Else
                 If (tCfg.scala_ANA1 = 0) Then
@@ -210,7 +210,7 @@ Public Class clsURTU
                 x -= 65536
             End If
 
-            If Not (tCfg.tipo = 0) And Not (tCfg.numCanaleAD_ANA1 = 0) Then
+            If Not (tCfg.tipo = clsRTUds.TipoStazione.ProtezioneCatodica) And Not (tCfg.numCanaleAD_ANA1 = 0) Then
                 scala = 5000
             Else
                 If (tCfg.scala_ANA1 = 0) Then
@@ -233,7 +233,7 @@ Public Class clsURTU
         Dim tCfg As clsRTUcfgPC
         If TypeOf (mCfg) Is clsRTUcfgPC Then
             tCfg = CType(mCfg, clsRTUcfgPC)
-            If Not (tCfg.tipo = 0) And Not (tCfg.numCanaleAD_ANA0 = 0) Then
+            If Not (tCfg.tipo = clsRTUds.TipoStazione.ProtezioneCatodica) And Not (tCfg.numCanaleAD_ANA0 = 0) Then
                 scala = 5000
             Else
                 If (tCfg.scala_ANA0 = 0) Then
@@ -265,7 +265,7 @@ Public Class clsURTU
         Dim tCfg As clsRTUcfgPC
         If TypeOf (mCfg) Is clsRTUcfgPC Then
             tCfg = CType(mCfg, clsRTUcfgPC)
-            If Not (tCfg.tipo = 0) And Not (tCfg.numCanaleAD_ANA1 = 0) Then
+            If Not (tCfg.tipo = clsRTUds.TipoStazione.ProtezioneCatodica) And Not (tCfg.numCanaleAD_ANA1 = 0) Then
                 scala = 5000
             Else
                 If (tCfg.scala_ANA1 = 0) Then

@@ -29,10 +29,6 @@ Public Class ucDSdownload
     Private lastMinuto As Integer
 
     Private Enum statoDSdwn
-        ''' <summary>
-        ''' The values are used as raw literals in stato assignments, so renumbering them breaks
-        ''' those comparisons.
-        ''' </summary>
         NessunProgetto = 0 'NON E' STATO SELEZIONATO NESSUN PROGETTO. IL BOTTONE PUO' ESSERE SOLO PREMUTO PER CAMBIARE DA "FERMO" A "SELEZIONA PROGETTO"
         Fermo = 1 ' IL PROGRAMMA DI DOWNLOAD E' STATO AVVIATO. SI PUO' SCEGLIERE SE AVVIARE IN "AUTOMATICO" OPPURE IN "MANUALE" OPPURE "SELEZIONA IL PROGETTO DA CARICARE"
         AvvioAutomatico = 2 'IL PROGRAMMA DI DOWNLOAD E' STATO AVVIATO IN MODO AUTOMATICO. VIENE FATTO IL DOWNLOAD SECONDO LO SCHEDULER
@@ -105,9 +101,7 @@ Public Class ucDSdownload
             progettoSelezionato = fopen.FileName
             Dim sv As New clsINI_Datastore(modGlobal.mFrmMain.inifile)
             sv.save_progetto_selezionato(progettoSelezionato)
-            ' 1 is statoDSdwn.Fermo. stato is an Integer compared against the enum, so the
-            ' literals must match the enum values.
-            stato = 1
+            stato = statoDSdwn.Fermo
             setAvviato(False)
             inserireStazioni()
             btnSMSnonGestiti.Enabled = True
@@ -190,9 +184,8 @@ Public Class ucDSdownload
 
     Private Sub avviaAutomatico()
 
-        ' 2 is statoDSdwn.AvvioAutomatico, which makes TimerSec_Tick query the scheduler every
-        ' second.
-        stato = 2
+        ' AvvioAutomatico makes TimerSec_Tick query the scheduler every second.
+        stato = statoDSdwn.AvvioAutomatico
         setAvviato(True)
 
         prj = New clsProgetto
@@ -217,8 +210,8 @@ Public Class ucDSdownload
     End Sub
 
     Private Sub avviaManualeLocale(ByVal ind As Integer, ByVal lettSMS As Boolean)
-        ' 3 is statoDSdwn.AvvioManuale. TimerSec_Tick schedules nothing in this state.
-        stato = 3
+        ' TimerSec_Tick schedules nothing in this state.
+        stato = statoDSdwn.AvvioManuale
         setAvviato(True)
         thDS = New clsDSth(Me, ind, lettSMS)
         thDS.startLocale()
@@ -226,7 +219,7 @@ Public Class ucDSdownload
     End Sub
 
     Private Sub avviaManualeRemoto(ByVal ind As Integer, ByVal lettSMS As Boolean)
-        stato = 3
+        stato = statoDSdwn.AvvioManuale
         setAvviato(True)
         thDS = New clsDSth(Me, ind, lettSMS)
         thDS.startRemoto()
@@ -248,7 +241,7 @@ Public Class ucDSdownload
 
         ' Aggiungere qualsiasi codice di inizializzazione dopo la chiamata a InitializeComponent().
         InitializeComponent()
-        ' The clock ticks from construction on. stato is 0 until a project is chosen, so nothing
+        ' The clock ticks from construction on. stato is NessunProgetto until a project is chosen, so nothing
         ' is scheduled before that.
         TimerSec.Start()
 
@@ -263,12 +256,12 @@ Public Class ucDSdownload
         Dim sv As New clsINI_Datastore(modGlobal.mFrmMain.inifile)
         progettoSelezionato = sv.load_progetto_selezionato
         If progettoSelezionato = "" Then
-            stato = 0
+            stato = statoDSdwn.NessunProgetto
             setNOprogetto()
             lvStazioni.Items.Clear()
             setStatoDs(False, "")
         Else
-            stato = 1
+            stato = statoDSdwn.Fermo
             setAvviato(False)
             inserireStazioni()
             setStatoSMS(False)

@@ -42,8 +42,8 @@ Public Class ucDatastore
     ''' start page and a red toolbar.
     ''' </summary>
     Public Sub New()
-        statoUI = 0
-        statoDS = 0
+        statoUI = StatiUI.PaginaPrincipale
+        statoDS = StatiDS.NessunProgetto
         ucPrincipale = New ucDSprincipale()
         ucPrj = New ucProgetto()
         ucDS = New ucDSdownload()

@@ -48,7 +48,7 @@ Partial Public Class ucProgetto
   ''' </summary>
   Private Sub testStazione(ByVal b As Boolean)
     Dim r = mOperazioniProgetto.getStazione()
-    setStato(18)
+    setStato(StatiUI.PaginaStazioneTestPC)
     testLocRem = b
   End Sub
   Private Sub btnStazioneTestLocale_Click(sender As Object, e As EventArgs) Handles btnStazioneTestLocale.Click

@@ -195,7 +195,7 @@ Partial Public Class ucProgetto
             copyFromPrj()
             ' A freshly loaded project counts as unchanged.
             changePrj = False
-            setStato(1)
+            setStato(StatiUI.PaginaWorkDir)
         Else
             frmMain.mostraMsg(My.Resources.CFG_erroreCaricaProgettoDefault, frmVisualizzaMessaggio.ModoErrore)
         End If
@@ -218,7 +218,7 @@ Partial Public Class ucProgetto
             End If
             copyFromPrj()
             changePrj = False
-            setStato(6)
+            setStato(StatiUI.PaginaStazioni)
         Else
 
         End If
@@ -551,7 +551,7 @@ Partial Public Class ucProgetto
         If rtu.load(IO.Path.Combine(Application.StartupPath, nomeStazioneDefault)) Then
             copyFromStaz(rtu)
             modificaStazione = False
-            setStato(10)
+            setStato(ucStato.modStazione)
         Else
             frmMain.mostraMsg(My.Resources.CFG_erroreStazioneDefault, frmVisualizzaMessaggio.ModoErrore)
         End If
@@ -618,7 +618,7 @@ Partial Public Class ucProgetto
     ''' at 0A. Every other combination selects the voltage scale, which starts at 0V.
     ''' </summary>
     Private Function getLabelStazioneAINinizioScala(ByVal i As Integer, ByVal tipo As Integer, ByVal ad As Integer) As String
-        If tipo <> 0 And ad <> 0 Then
+        If tipo <> clsRTUds.TipoStazione.ProtezioneCatodica And ad <> 0 Then
             Return " @ 0A"
         Else
             Return " @ 0V"
@@ -631,7 +631,7 @@ Partial Public Class ucProgetto
     ''' yields "V @ 20V".
     ''' </summary>
     Private Function getLabelStazioneAINfineScala(ByVal i As Integer, ByVal tipo As Integer, ByVal ad As Integer) As String
-        If tipo <> 0 And ad <> 0 Then
+        If tipo <> clsRTUds.TipoStazione.ProtezioneCatodica And ad <> 0 Then
             Return " @ 5A"
         Else
             If i = 0 Then

@@ -38,18 +38,18 @@ Partial Public Class ucProgetto
         ' Going back to the start stops both serial polling timers before the state changes.
         tmrModemSeriali.Stop()
         tmrLocaleSeriali.Stop()
-        setStato(0)
+        setStato(StatiUI.PaginaProgetto)
     End Sub
     Public Sub setInizioProgetto()
 
         tmrModemSeriali.Stop()
         tmrLocaleSeriali.Stop()
-        setStato(1)
+        setStato(StatiUI.PaginaWorkDir)
     End Sub
 Public Sub setInizioStazione()
 
          ' Unlike setInizio and setInizioProgetto, this leaves the serial timers running.
-         setStato(10)
+         setStato(ucStato.modStazione)
      End Sub
 'funzione stati
     Private Sub setStato(ByVal st As Integer)
@@ -60,7 +60,7 @@ Public Sub setInizioStazione()
         stato = st
 
         'inizializzazione toolbar
-        If st = 0 Then
+        If st = StatiUI.PaginaProgetto Then
             ToolStripProgetto.Text = ""
             ToolStripStazione.Visible = False
             ToolStripLabelStazione.Visible = False
