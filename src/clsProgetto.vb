@@ -90,15 +90,15 @@ Public Class clsProgetto
             backupEMAIL = inifile.load_backup_email
             backupFTP = inifile.load_backup_ftp
 
-            Dim filedcls() = inifile.load_Stazioni
+            Dim nomiStazioni() = inifile.load_Stazioni
 
             ' Both lists are emptied together so that paths and loaded stations stay aligned by
             ' index.
             stazioni.Clear()
             ReDim stazioniPath(-1)
 
-            For i = 0 To filedcls.Length - 1
-                Me.addStazionePath(inifile.load_Stazione_File(filedcls(i)))
+            For i = 0 To nomiStazioni.Length - 1
+                Me.addStazionePath(inifile.load_Stazione_File(nomiStazioni(i)))
             Next
 
             Return True

@@ -311,7 +311,7 @@ Public Class clsRTUcfgPC
         ' Results are not clamped, so 400 with scala 0 gives 40000, which scaling1 reads back as
         ' -255.36.
         If (ret < 0) Then
-            ret = 65536 + CType(ret, Integer)
+            ret = 65536 + ret
         End If
         Return ret
     End Function
@@ -334,7 +334,7 @@ Public Class clsRTUcfgPC
         End If
 
         If (ret < 0) Then
-            ret = 65536 + CType(ret, Integer)
+            ret = 65536 + ret
         End If
         Return ret
     End Function

@@ -29,16 +29,14 @@ Public Class clsRTUds
     ''' </summary>
     Public Function Compare(x As Object, y As Object) As Integer Implements System.Collections.IComparer.Compare
         Dim v1, v2 As Long
-        Dim v11, v22 As clsRTUds
-        v11 = CType(x, clsRTUds)
-        v22 = CType(y, clsRTUds)
+        Dim stazione1, stazione2 As clsRTUds
+        stazione1 = CType(x, clsRTUds)
+        stazione2 = CType(y, clsRTUds)
 
-        Dim rcfg1 As clsRTUcfgPC = CType(v11.cfg.mCfg, clsRTUcfgPC)
-        v1 = rcfg1.oraAcc.Ticks
+        Dim rcfg1 As clsRTUcfgPC = CType(stazione1.cfg.mCfg, clsRTUcfgPC)
         v1 = rcfg1.oraAcc.Ticks
 
-        Dim rcfg2 As clsRTUcfgPC = CType(v22.cfg.mCfg, clsRTUcfgPC)
-        v2 = rcfg2.oraAcc.Ticks
+        Dim rcfg2 As clsRTUcfgPC = CType(stazione2.cfg.mCfg, clsRTUcfgPC)
         v2 = rcfg2.oraAcc.Ticks
 
         If v1 < v2 Then Return -1
