@@ -28,8 +28,7 @@ Public Class clsINI
         i = s.IndexOf("[")
         j = s.IndexOf("]")
 
-        Dim s1 As String = s.Substring(i + 1, j - i - 1)
-        Return s1
+        Return s.Substring(i + 1, j - i - 1)
     End Function
 
     ' Récupère tous les clés d'une sesion dans un INI
@@ -76,8 +75,7 @@ Public Class clsINI
         Dim i As Integer
         i = s.IndexOf("=")
 
-        Dim s1 As String = s.Substring(i + 1).Trim()
-        Return s1
+        Return s.Substring(i + 1).Trim()
 
     End Function
 
@@ -190,29 +188,19 @@ Public Class clsINI
         Dim i As Integer
         i = s.IndexOf("=")
 
-        Dim s1 As String = s.Substring(0, i).Trim()
-        Return s1
+        Return s.Substring(0, i).Trim()
 
     End Function
 
     Public Shared Sub INI_SCRIVI(ByVal pstrFile As String, ByVal pstrSezione As String, ByVal pstrChiave As String, ByVal pstrValore As String)
-        Dim strFile As String = pstrFile
-        INIWrite(strFile, pstrSezione, pstrChiave, pstrValore)
+        INIWrite(pstrFile, pstrSezione, pstrChiave, pstrValore)
     End Sub
 
     Public Shared Function INI_LEGGI(ByVal pstrFile As String, ByVal pstrSezione As String, ByVal pstrChiave As String, ByVal pstrDefault As String) As String
-        Dim strFile As String
-        Dim strValore As String = ""
-        strFile = pstrFile
-        strValore = INIRead(strFile, pstrSezione, pstrChiave, pstrDefault)
-        Return strValore
+        Return INIRead(pstrFile, pstrSezione, pstrChiave, pstrDefault)
     End Function
 
     Public Shared Function INI_LEGGI(ByVal pstrFile As String, ByVal pstrSezione As String) As String()
-        Dim strFile As String
-        Dim astrChiavi(-1) As String
-        strFile = pstrFile
-        astrChiavi = INIRead(strFile, pstrSezione)
-        Return astrChiavi
+        Return INIRead(pstrFile, pstrSezione)
     End Function
 End Class

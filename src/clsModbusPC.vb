@@ -1061,9 +1061,7 @@ Public Class clsModbusPC
             vb(2) = v(pos + 0) Mod &H100
             vb(1) = v(pos + 1) \ &H100
             vb(0) = v(pos + 1) Mod &H100
-            Dim f As Single
-            f = BitConverter.ToSingle(vb, 0)
-            Return f
+            Return BitConverter.ToSingle(vb, 0)
         Catch ex As Exception
             Return -1
         End Try

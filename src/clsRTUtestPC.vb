@@ -21,8 +21,6 @@ Public Class clsRTUtestPC
     ''' above FFFF give more digits, and negative values give eight.
     ''' </summary>
     Public Function getStatoString() As String
-        Dim ret As String
-        ret = String.Format("{0:x4}", statoRTU)
-        Return ret
+        Return String.Format("{0:x4}", statoRTU)
     End Function
 End Class
