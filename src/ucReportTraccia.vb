@@ -142,8 +142,7 @@ Public Class ucReportTraccia
 
     Public Function save(ByVal f As String, ByVal ind As Integer) As Boolean
         Dim ret As Boolean
-        Dim ua As Boolean
-        Dim ub As Boolean
+        Dim sms As Boolean
 
         Try
             Dim f_ini As New clsINI_TracciaReport()
@@ -160,7 +159,7 @@ Public Class ucReportTraccia
             f_ini.save_interpola(ind, chkSmooth.Checked)
             ' Any exception while writing makes save return False. Fields written before the
             ' failure stay in the file.
-            f_ini.save_sms(ind, ub)
+            f_ini.save_sms(ind, sms)
             f_ini.save_stazione(ind, cmbStazione.SelectedIndex)
             f_ini.save_variabile(ind, cmbVar.SelectedIndex)
 
@@ -174,8 +173,6 @@ Public Class ucReportTraccia
 
     Public Function loadd(ByVal f As String, ByVal ind As Integer) As Boolean
         Dim ret As Boolean
-        Dim ua As Boolean
-        Dim ub As Boolean
 
         Try
             Dim f_ini As New clsINI_TracciaReport()
