@@ -130,35 +130,31 @@ Partial Public Class ucProgetto
     mOperazioniProgetto.setStazione(lvStazioni.SelectedIndices(0))
     stazioneAzzeraLocale()
   End Sub
-  ''' <summary>
-  ''' abilitaDwnFile0 drives the File1 controls and abilitaDwnFile1 the File2 controls. The numbers
-  ''' in these names run one below the control names.
-  ''' </summary>
-  Private Sub chkStazioneGPFile0Attiva_CheckedChanged(sender As Object, e As EventArgs) Handles chkStazionePCFile1Attiva.CheckedChanged
-    abilitaDwnFile0(chkStazionePCFile1Attiva.Checked)
+  Private Sub chkStazionePCFile1Attiva_CheckedChanged(sender As Object, e As EventArgs) Handles chkStazionePCFile1Attiva.CheckedChanged
+    abilitaDwnFile1(chkStazionePCFile1Attiva.Checked)
   End Sub
 
-  Private Sub chkStazioneGPFile1Attiva_CheckedChanged(sender As Object, e As EventArgs) Handles chkStazionePCFile2Attiva.CheckedChanged
-    abilitaDwnFile1(chkStazionePCFile2Attiva.Checked)
+  Private Sub chkStazionePCFile2Attiva_CheckedChanged(sender As Object, e As EventArgs) Handles chkStazionePCFile2Attiva.CheckedChanged
+    abilitaDwnFile2(chkStazionePCFile2Attiva.Checked)
   End Sub
 
-  Private Sub btnStazioneFile0Completo_Click(sender As Object, e As EventArgs) Handles btnStazioneFile1Completo.Click
+  Private Sub btnStazioneFile1Completo_Click(sender As Object, e As EventArgs) Handles btnStazioneFile1Completo.Click
     ' Full range 0..4319, which is 4320 records.
     numStazionePCFile1RecStart.Value = 0
     numStazionePCFile1RecStop.Value = 4319
   End Sub
 
-  Private Sub btnStazioneFile1Completo_Click(sender As Object, e As EventArgs) Handles btnStazioneFile2Completo.Click
+  Private Sub btnStazioneFile2Completo_Click(sender As Object, e As EventArgs) Handles btnStazioneFile2Completo.Click
     ' Full range 0..29, which is 30 records.
     numStazionePCFile2RecStart.Value = 0
     numStazionePCFile2RecStop.Value = 29
   End Sub
-  Private Sub abilitaDwnFile0(ByVal b As Boolean)
+  Private Sub abilitaDwnFile1(ByVal b As Boolean)
     numStazionePCFile1RecStart.Enabled = b
     numStazionePCFile1RecStop.Enabled = b
     btnStazioneFile1Completo.Enabled = b
   End Sub
-  Private Sub abilitaDwnFile1(ByVal b As Boolean)
+  Private Sub abilitaDwnFile2(ByVal b As Boolean)
     numStazionePCFile2RecStart.Enabled = b
     numStazionePCFile2RecStop.Enabled = b
     btnStazioneFile2Completo.Enabled = b

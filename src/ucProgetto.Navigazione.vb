@@ -32,7 +32,7 @@ Partial Public Class ucProgetto
         chkStazionePCFile3Attiva.Checked = False
         For j = 0 To rtu.files.Length - 1
             If rtu.files(j).fileTipo = clsDSfile.TipoFile.File1_PC Then
-                ' Each Value assignment fires checkLimitiGPfile0, which pulls Start down to Stop
+                ' Each Value assignment fires checkLimitiPCfile1, which pulls Start down to Stop
                 ' whenever Start exceeds Stop at that moment. So Stop is set first, and a Start
                 ' larger than the Stop still on screen is not lowered.
                 numStazionePCFile1RecStop.Value = rtu.files(j).recordStop
@@ -44,7 +44,7 @@ Partial Public Class ucProgetto
                 Else
                     chkStazionePCFile1Attiva.Checked = False
                 End If
-                abilitaDwnFile0(chkStazionePCFile1Attiva.Checked)
+                abilitaDwnFile1(chkStazionePCFile1Attiva.Checked)
             ElseIf rtu.files(j).fileTipo = clsDSfile.TipoFile.File2_PC Then
                 numStazionePCFile2RecStop.Value = rtu.files(j).recordStop
                 numStazionePCFile2RecStart.Value = rtu.files(j).recordStart
@@ -53,7 +53,7 @@ Partial Public Class ucProgetto
                 Else
                     chkStazionePCFile2Attiva.Checked = False
                 End If
-                abilitaDwnFile1(chkStazionePCFile2Attiva.Checked)
+                abilitaDwnFile2(chkStazionePCFile2Attiva.Checked)
             ElseIf rtu.files(j).fileTipo = clsDSfile.TipoFile.File3_PC Then
                 numStazionePCFile3RecStart.Value = rtu.files(j).recordStart
                 numStazionePCFile3RecStop.Value = rtu.files(j).recordStop
@@ -581,32 +581,32 @@ Partial Public Class ucProgetto
     ''' Start is never left above Stop. Lowering Stop below Start drags Start down too: Start 80
     ''' with Stop set to 50 gives Start 50.
     ''' </summary>
-    Private Sub checkLimitiGPfile0()
+    Private Sub checkLimitiPCfile1()
         If numStazionePCFile1RecStart.Value > numStazionePCFile1RecStop.Value Then
             numStazionePCFile1RecStart.Value = numStazionePCFile1RecStop.Value
         End If
     End Sub
 
-    Private Sub numStazioneGPFile0RecStart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile1RecStart.ValueChanged
-        checkLimitiGPfile0()
+    Private Sub numStazionePCFile1RecStart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile1RecStart.ValueChanged
+        checkLimitiPCfile1()
     End Sub
 
-    Private Sub numStazioneGPFile0RecStop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile1RecStop.ValueChanged
-        checkLimitiGPfile0()
+    Private Sub numStazionePCFile1RecStop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile1RecStop.ValueChanged
+        checkLimitiPCfile1()
     End Sub
 
-    Private Sub checkLimitiGPfile1()
+    Private Sub checkLimitiPCfile2()
         If numStazionePCFile2RecStart.Value > numStazionePCFile2RecStop.Value Then
             numStazionePCFile2RecStart.Value = numStazionePCFile2RecStop.Value
         End If
     End Sub
 
-    Private Sub numStazioneGPFile1RecStart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile2RecStart.ValueChanged
-        checkLimitiGPfile1()
+    Private Sub numStazionePCFile2RecStart_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile2RecStart.ValueChanged
+        checkLimitiPCfile2()
     End Sub
 
-    Private Sub numStazioneGPFile1RecStop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile2RecStop.ValueChanged
-        checkLimitiGPfile1()
+    Private Sub numStazionePCFile2RecStop_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles numStazionePCFile2RecStop.ValueChanged
+        checkLimitiPCfile2()
     End Sub
 
     Private Function getLabelStazioneAINfs(ByVal i As Integer) As String
