@@ -35,7 +35,7 @@ Public Class ConfiguratorTests
         Dim prj = CType(t.GetField("prj", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(cfg), clsProgetto)
         Assert.True(prj.load(filename))
         t.GetMethod("copyFromPrj", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cfg, Nothing)
-        t.GetMethod("setStato", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cfg, New Object() {6})
+        t.GetMethod("setStato", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(cfg, New Object() {CInt(ucProgetto.StatiUI.PaginaStazioni)})
     End Sub
 
     Private Sub scegliStazione(ByVal i As Integer)
