@@ -21,12 +21,11 @@ Public Class clsFileDati_file1_PC
         mintNrecordInserted = 0
         ' ReDim takes upper bounds, so each array has one spare slot: n = 10 gives 11 timestamps
         ' and 31 values per channel.
-        ReDim mintTimeStamp(mintNrecord * 1)
+        ReDim mintTimeStamp(mintNrecord)
         ReDim mintCanaleAnalogico1(mintNrecord * 3)
         ReDim mintCanaleAnalogico2(mintNrecord * 3)
     End Sub
     Public Sub addRecord(ByVal n As Integer, ByRef b() As Integer, ByRef dt As DateTime)
-        n = 1 * n
         mintTimeStamp(n) = dt
         ' Record n uses slots 3n to 3n+2. b(0..2) go to channel 1 and b(3..5) to channel 2.
         mintCanaleAnalogico1(3 * n) = b(0)

@@ -38,8 +38,8 @@ Public Class ucDatastore
 #End Region
 #Region "Costruttore"
     ''' <summary>
-    ''' Both states start at 0, which means PaginaPrincipale and NessunProgetto, so Load shows the
-    ''' start page and a red toolbar.
+    ''' The states start at PaginaPrincipale and NessunProgetto, so Load shows the start page and a
+    ''' red toolbar.
     ''' </summary>
     Public Sub New()
         statoUI = StatiUI.PaginaPrincipale
